@@ -1,0 +1,122 @@
+Imports excel = Microsoft.Office.Interop.Excel
+Imports System.Globalization.CultureInfo
+
+Public Class frmStatestiek2
+
+    Public Sub New()
+        MyBase.New()
+
+        'The Windows Form Designer requires this call.
+        InitializeComponent()
+
+    End Sub
+
+    Dim moExcellApp As excel.Application
+    Private Sub frmStatestiek2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        System.Threading.Thread.CurrentThread.CurrentCulture = New System.Globalization.CultureInfo("en-US")
+
+        moExcellApp = New excel.Application
+        moExcellApp.Visible = False
+
+        ' create a new workbook
+        Dim oBook As excel.Workbook
+        Dim i As Integer
+        oBook = moExcellApp.Workbooks.Add
+
+        ' Delete extra sheets in the workbook
+        i = oBook.Worksheets.Count
+        ' Deletes from the last sheet down and recounts each time, until only sheet 1 is left.
+        While i > 1
+            Dim oWorksheet As excel.Worksheet
+            oWorksheet = oBook.Worksheets(i)
+            oWorksheet.Delete()
+            i = oBook.Worksheets.Count
+        End While
+        Dim sheet1 As excel.Worksheet
+        Dim oRange As excel.Range
+        sheet1 = oBook.Worksheets(1)
+        sheet1.Name = "Liedjes per Genre"
+        Dim Rij As Integer = 1
+        For Each oAlbum As Mediatheek.Data.clsGenre In Mediatheek.DataAcces.clsAlbumDA.GetAlbumsPerGenre
+            oRange = sheet1.Cells(Rij, 1)
+            ' Column A gets the name returned by the lookup on GenreNaam, not GenreNaam itself.
+            oRange.Value = Mediatheek.DataAcces.clsGenreDA.GetGenreByGenreID(oAlbum.GenreNaam).GenreNaam
+            Rij += 1
+        Next
+        Dim Ij As Integer = 1
+        ' The list is fetched again, so both calls must return the same rows in the same order to
+        ' keep column B beside its genre.
+        For Each oAlbum As Mediatheek.Data.clsGenre In Mediatheek.DataAcces.clsAlbumDA.GetAlbumsPerGenre
+            oRange = sheet1.Cells(Ij, 2)
+            oRange.Value = oAlbum.GenreID
+            Ij += 1
+        Next
+        moExcellApp.DisplayAlerts = False
+        oBook.SaveAs(Application.StartupPath & "\files\LiedjesPerGenre.xls")
+        moExcellApp.DisplayAlerts = True
+
+        'Get the last filled cell in column A
+        Dim iLastCell As Integer = 1
+        oRange = sheet1.Range("A1")
+        ' Stops at the first empty cell in column A, so an empty genre name cuts the chart range
+        ' short. Five rows give the range A1:B5.
+        While Not oRange.Value Is Nothing
+            oRange = oRange.Offset(1, 0)
+            iLastCell += 1 'keep a track on the last filled row
+        End While
+        iLastCell -= 1
+
+        oBook.Charts.Add()
+
+        oBook.ActiveChart.ChartType = excel.XlChartType.xlColumnClustered  'see VBA help for other types
+
+        ' Plotting by columns makes column A the categories and column B the values.
+        oBook.ActiveChart.SetSourceData(source:=sheet1.Range("A1:B" & iLastCell), PlotBy:=excel.XlRowCol.xlColumns)
+
+        ' This name must match the name given to sheet1 above.
+        oBook.ActiveChart.Location(excel.XlChartLocation.xlLocationAsObject, "Liedjes per Genre") 'Other possible constants:xlLocationAsNewSheet,xlLocationAutomatic
+        ' Then, add some other embellishments to it
+        With oBook.ActiveChart
+            ' Add a chart title
+            .HasTitle = True
+            .ChartTitle.Characters.Text = "Aantal Liedjes per Genre"
+            ' Add some more information to the chart
+            .Axes(excel.XlAxisType.xlValue).MajorUnit = 1
+            ' Modify the category (x) axis and provide a label
+            .Axes(excel.XlAxisType.xlCategory).HasTitle = True
+            .Axes(excel.XlAxisType.xlCategory).AxisTitle.Characters.Text = "Genre"
+            ' Modify the values (y) axis and provide a label
+            .Axes(excel.XlAxisType.xlValue).HasTitle = True
+            .Axes(excel.XlAxisType.xlValue).AxisTitle.Characters.Text = "aantal"
+        End With
+        With oBook.ActiveChart
+            .HasLegend = False
+        End With
+
+        oBook.ActiveChart.HasDataTable = False
+
+
+        'Export the chart as picture
+        Dim straatswat As String = "\images\LiedjesPerGenre.gif"
+        Dim retval As String = Dir(Application.StartupPath & straatswat)
+        ' An existing picture is reused as is, so the chart is exported only when the file is
+        ' missing.
+        If retval = "" Then 'picture is not yet exported?
+            oBook.ActiveChart.Export(Application.StartupPath & straatswat)  'defaults filter = fitGIF
+        End If
+        oBook.Close(False)
+
+        If Not Me.picGrafiek.Image Is Nothing Then
+            ' The old image is disposed before a new one is loaded.
+            Me.picGrafiek.Image.Dispose()
+            Me.picGrafiek.Image = Nothing
+        End If
+        Me.picGrafiek.Image = Image.FromFile(Application.StartupPath & straatswat)
+
+        moExcellApp.Quit()
+
+        ' delete excel proces
+        Process.GetProcessesByName("EXCEL")(0).Kill()
+
+    End Sub
+End Class
