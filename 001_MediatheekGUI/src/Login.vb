@@ -58,6 +58,7 @@ Public Class Login
         Me.Hide()
         Dim myfrm As New frmNew
         myfrm.Show()
+        Me.Close()
     End Sub
 
 #End Region
