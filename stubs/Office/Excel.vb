@@ -251,7 +251,7 @@ Namespace Microsoft.Office.Interop.Excel
                 aLabels(i) = Convert.ToString(moBron.Offset(i, 0).Value)
                 aWaarden(i) = Convert.ToDouble(moBron.Offset(i, 1).Value)
             Next
-            Dim dMax As Double = Math.Max(1, aWaarden.Max())
+            Dim dMax As Double = Math.Max(1, aWaarden.DefaultIfEmpty().Max())
             Using oBeeld As New Bitmap(480, 320), oTekening As Graphics = Graphics.FromImage(oBeeld), oLetter As New Font(FontFamily.GenericSansSerif, 9)
                 oTekening.Clear(Color.White)
                 If HasTitle Then oTekening.DrawString(ChartTitle.Characters.Text, oLetter, Brushes.Black, 10, 8)
