@@ -133,9 +133,10 @@ Public Class frmAlbumOpzoeken
     Private Sub verwijderAlbum(ByVal sAlbumID As String)
      
         Try
-            ' Performances are removed by album id before the album itself. If the album delete
-            ' then fails, the performances stay removed and only the message is shown.
+            ' Performances and loans are removed by album id before the album itself. If the album
+            ' delete then fails, they stay removed and only the message is shown.
             clsUitvoeringDA.VerwijderUitvoeringenByAlbumID(sAlbumID)
+            clsAlbumDA.VerwijderOntleningenByAlbumID(sAlbumID)
             clsAlbumDA.VerwijderAlbum(sAlbumID)
             Dim lviItem As ListViewItem
             For Each lviItem In lvwResultaten.Items

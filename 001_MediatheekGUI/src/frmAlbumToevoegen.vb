@@ -154,6 +154,7 @@ Public Class frmAlbumToevoegen
             If Me.Validatie = True Then
                 voerUitOpDatabase()
                 resetInputFields()
+                toevoegIdIngeven()
             End If
         End If
 

@@ -359,6 +359,7 @@ Public Class frmAlbumWijzigen
             sPad = "een of ander pad"
             oAlbum = New clsAlbum(sId, sTitel, sJaar, sHuis, sAantal, sGenre, sLocatie, sPad)
             clsAlbumDA.WijzigAlbum(oAlbum)
+            Me.mGegevenAlbum = oAlbum
             ' Raised only when WijzigAlbum returned without an exception, so listeners can
             ' refresh.
             RaiseEvent AlbumGewijzigd()

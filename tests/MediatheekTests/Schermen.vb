@@ -30,6 +30,11 @@ Public MustInherit Class Schermen
         AddHandler Application.ThreadException, Sub(sender, e) mlstFouten.Add(e.Exception)
     End Sub
 
+    ''' <summary>
+    ''' Answers a message box that no Dialogen of the test itself expects, and fails the test.
+    ''' </summary>
+    Private ReadOnly moOnverwacht As New Dialogen
+
     Protected Sub New()
         mlstFouten.Clear()
     End Sub
@@ -64,7 +69,9 @@ Public MustInherit Class Schermen
         For Each oForm As Form In Application.OpenForms.Cast(Of Form)().Reverse().ToList()
             oForm.Dispose()
         Next
+        moOnverwacht.Dispose()
         Assert.Empty(mlstFouten)
+        Assert.Empty(moOnverwacht.Teksten)
     End Sub
 
 End Class
