@@ -173,10 +173,9 @@ Public Class frmOntlenerToevoegen
         ' Controle op unieke ontleners
         For Each lidverbestaat As clsOntlener In ontleners
 
-            ' A borrower counts as a duplicate only when every field matches exactly, the proposed
-            ' id included. The birth date is compared as the joined text, so "5/3/1990" and
-            ' "05/03/1990" differ.
-            If lidverbestaat.Id = nieuweOntlener.Id And lidverbestaat.VoorNaam = nieuweOntlener.VoorNaam And _
+            ' A borrower counts as a duplicate when every field but the proposed id matches exactly.
+            ' The birth date is compared as the joined text, so "5/3/1990" and "05/03/1990" differ.
+            If lidverbestaat.VoorNaam = nieuweOntlener.VoorNaam And _
                 lidverbestaat.AchterNaam = nieuweOntlener.AchterNaam And lidverbestaat.Adres = nieuweOntlener.Adres And _
                 lidverbestaat.PostCode = nieuweOntlener.PostCode And lidverbestaat.Gemeente = nieuweOntlener.Gemeente And _
                 lidverbestaat.GeboorteDatum = nieuweOntlener.GeboorteDatum And _

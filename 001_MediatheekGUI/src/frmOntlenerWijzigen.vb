@@ -77,7 +77,7 @@ Public Class frmOntlenerWijzigen
                 Me.txtWijzigOntStraat.Text = Adres.Substring(0, Adres.Length - 2)
                 Me.txtWijzigOntNr.Text = Adres.Substring(Adres.Length - 2, 2)
             End If
-            Me.dtpGeboorteDatum.Text = Ontlener.GeboorteDatum
+            Me.dtpGeboorteDatum.Value = CDate(Ontlener.GeboorteDatum)
         Next
     End Sub
 

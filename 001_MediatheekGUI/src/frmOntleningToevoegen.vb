@@ -182,10 +182,10 @@ Public Class frmOntleningToevoegen
             strachternaam = objOntlenerBezit.AchterNaam
         Next objOntlenerBezit
         ' Objekt aanmaken van die ontlener.
-        lstOntleners2 = clsOntlenerDA.GetOntleners2(strachternaam)
+        lstOntleners2 = clsOntlenerDA.GetOntlenersById(intGekozenId)
         ' loop maken enkel door het nodige te bereiken 1 loop wordt aangemaakt. Zo kunnen we de id infoen.
         For Each objOntlener In lstOntleners2
-            ' intOntlenerid takes the Id of the last borrower returned for that surname.
+            ' intOntlenerid takes the Id of the chosen borrower.
             intOntlenerid = CInt(objOntlener.Id)
         Next objOntlener
         ' Runs once per album on the right. That is at most one, given the rule in

@@ -217,9 +217,8 @@ Public Class frmOntleningWijzigen
         Next
     End Sub
     Private Sub voeruitopdatabase()
-        ' The loan looked up is the combo position plus one, e.g. the third entry (index 2) loads
-        ' loan "3".
-        Dim ontleningid As String = Convert.ToString(cboKiesOntlener.SelectedIndex + 1)
+        ' The loan looked up is the one that choosing the borrower loaded into txtToevoegId.
+        Dim ontleningid As String = txtToevoegId.Text
         Dim listontlening As ArrayList = clsOntleningDA.GetOntleningById(ontleningid)
 
 

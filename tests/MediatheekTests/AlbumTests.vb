@@ -19,21 +19,11 @@ Public Class AlbumTests
         Return Tonen(New frmAlbumBeheer)
     End Function
 
-    Private Shared Sub Kies(ByVal oForm As Form, ByVal sCombo As String, ByVal sTekst As String)
-        Dim oCombo As ComboBox = Veld(Of ComboBox)(oForm, sCombo)
-        oCombo.SelectedIndex = oCombo.Items.Cast(Of Object)().ToList().FindIndex(Function(o) oCombo.GetItemText(o) = sTekst)
-    End Sub
-
     Private Shared Sub LiedToevoegen(ByVal oForm As Form, ByVal sTitel As String, ByVal sDuur As String, Optional ByVal sTitelVeld As String = "txtTitelLied")
         Typ(oForm, sTitelVeld, sTitel)
         Typ(oForm, "txtDuurLied", sDuur)
         Klik(oForm, "btnVoegLiedToe")
     End Sub
-
-    Private Shared Function Rijen(ByVal oForm As Form, ByVal sLijst As String) As String
-        Return String.Join("|", Veld(Of ListView)(oForm, sLijst).Items.Cast(Of ListViewItem)().Select( _
-            Function(i) String.Join(" ", i.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Select(Function(s) s.Text))))
-    End Function
 
     ''' <summary>
     ''' Adds an album through the add screen as a user does, with a new group or an existing one.
@@ -55,12 +45,6 @@ Public Class AlbumTests
         For Each sLied As String In aLiedjes
             LiedToevoegen(oForm, sLied.Split("="c)(0), sLied.Split("="c)(1))
         Next
-    End Sub
-
-    Private Shared Sub KiesRij(ByVal oForm As Form, ByVal sLijst As String, ByVal iRij As Integer)
-        Dim oLijst As ListView = Veld(Of ListView)(oForm, sLijst)
-        oLijst.Items(iRij).Selected = True
-        oLijst.GetType().GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(oLijst, New Object() {EventArgs.Empty})
     End Sub
 
     ''' <summary>

@@ -37,6 +37,7 @@ Public MustInherit Class Schermen
 
     Protected Sub New()
         mlstFouten.Clear()
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("nl-BE")
     End Sub
 
     Public Shared Function Tonen(ByVal oForm As Form) As Form
@@ -57,6 +58,25 @@ Public MustInherit Class Schermen
         Veld(Of Button)(oForm, sNaam).PerformClick()
         Application.DoEvents()
     End Sub
+
+    Public Shared Sub Kies(ByVal oForm As Form, ByVal sCombo As String, ByVal sTekst As String)
+        Dim oCombo As ComboBox = Veld(Of ComboBox)(oForm, sCombo)
+        oCombo.SelectedIndex = oCombo.Items.Cast(Of Object)().ToList().FindIndex(Function(o) oCombo.GetItemText(o) = sTekst)
+    End Sub
+
+    ''' <summary>
+    ''' Selects a row and clicks it, as the screens read the choice on either event.
+    ''' </summary>
+    Public Shared Sub KiesRij(ByVal oForm As Form, ByVal sLijst As String, ByVal iRij As Integer)
+        Dim oLijst As ListView = Veld(Of ListView)(oForm, sLijst)
+        oLijst.Items(iRij).Selected = True
+        oLijst.GetType().GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(oLijst, New Object() {EventArgs.Empty})
+    End Sub
+
+    Public Shared Function Rijen(ByVal oForm As Form, ByVal sLijst As String) As String
+        Return String.Join("|", Veld(Of ListView)(oForm, sLijst).Items.Cast(Of ListViewItem)().Select( _
+            Function(i) String.Join(" ", i.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Select(Function(s) s.Text))))
+    End Function
 
     ''' <summary>
     ''' The open form of this type that was opened last, or Nothing.
