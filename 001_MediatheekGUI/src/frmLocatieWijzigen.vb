@@ -76,7 +76,7 @@ Partial Public Class frmLocatieWijzigen
     End Sub
 
     Private Sub cboWijzigVak_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboWijzigVak.SelectedIndexChanged
-        comboboxenledigen()
+        cboWijzigSchap.Text = ""
         cbowijzigschapopvullen()
 
     End Sub

@@ -54,6 +54,7 @@ Public Class frmLocatieZoeken
             myItem.SubItems.Add(myLoc.Schap)
             myItem.SubItems.Add(myLoc.Soort)
             myItem.SubItems.Add(myLoc.MaxAantal)
+            myItem.Tag = myLoc
 
             lvwLocatiesZoeken.Items.Add(myItem)
 
@@ -72,8 +73,8 @@ Public Class frmLocatieZoeken
 
         For Each myItem In lvwLocatiesZoeken.SelectedItems()
 
-            ' dat is de locatie __ID is niet geselecteerd (rek-vak-schap-soort-max aantal
-            locationid = myItem.Index + 1
+            ' de locatie __ID staat niet in de kolommen (rek-vak-schap-soort-max aantal), wel in Tag
+            locationid = CInt(CType(myItem.Tag, clsLocatie).Id)
 
             ' alle albums zoeken die aan de geselecteerde locatie werden toegewezen
             Dim myId As ArrayList = clsLocatieDA.GetId(CStr(locationid))
