@@ -57,6 +57,8 @@ Public Class Login
     Private Sub openprogramma()
         Me.Hide()
         Dim myfrm As New frmNew
+        ' Closing the main window ends the program, with the screens opened beside it.
+        AddHandler myfrm.FormClosed, Sub(sender, e) Application.Exit()
         myfrm.Show()
         Me.Close()
     End Sub

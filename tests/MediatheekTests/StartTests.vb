@@ -115,7 +115,7 @@ Public Class StartTests
             Klik(oWelkom, "btnAfsluiten")
             Assert.Contains("Bent U zeker", oDialogen.ToString)
         End Using
-        Assert.Null(Open(Of frmNew)())
+        Assert.Empty(Application.OpenForms)
     End Sub
 
 End Class
