@@ -182,7 +182,7 @@ Public Class frmOntleningToevoegen
             strachternaam = objOntlenerBezit.AchterNaam
         Next objOntlenerBezit
         ' Objekt aanmaken van die ontlener.
-        lstOntleners2 = clsOntlenerDA.GetOntlenersById(intGekozenId)
+        lstOntleners2 = lstOntleners
         ' loop maken enkel door het nodige te bereiken 1 loop wordt aangemaakt. Zo kunnen we de id infoen.
         For Each objOntlener In lstOntleners2
             ' intOntlenerid takes the Id of the chosen borrower.

@@ -22,12 +22,12 @@ Public Class StartTests
         Return oDialogen
     End Function
 
-    Friend Shared Function Hoofdvenster() As frmNew
+    Private Shared Function Hoofdvenster() As frmNew
         Assert.Empty(Aanmelden("beheerder", "Mediatheek1").Teksten)
         Return Open(Of frmNew)()
     End Function
 
-    Friend Shared Function MenuItem(ByVal oForm As Form, ByVal ParamArray aPad() As String) As MenuItem
+    Private Shared Function MenuItem(ByVal oForm As Form, ByVal ParamArray aPad() As String) As MenuItem
         Dim oItems As Menu = oForm.Menu
         For Each sText As String In aPad
             oItems = oItems.MenuItems.Cast(Of MenuItem)().First(Function(m) m.Text = sText)

@@ -7,23 +7,14 @@ Imports Mono.Data.Sqlite
 ''' </summary>
 Public Module TestDatabase
 
-    Public Const Bestand As String = "mediatheek-test.db"
-
     Public Sub Nieuw()
-        File.Delete(Bestand)
-        Uitvoeren(File.ReadAllText("mediatheek.sql"))
-    End Sub
-
-    ''' <summary>
-    ''' Runs SQL straight on the test database, apart from the code under test.
-    ''' </summary>
-    Public Function Uitvoeren(ByVal sSQL As String) As Object
-        Using oCon As New SqliteConnection("Data Source=" & Bestand)
+        File.Delete("mediatheek-test.db")
+        Using oCon As New SqliteConnection(Configuration.ConfigurationSettings.AppSettings("ConnectionString"))
             oCon.Open()
-            Using oCmd As New SqliteCommand(sSQL, oCon)
-                Return oCmd.ExecuteScalar()
+            Using oCmd As New SqliteCommand(File.ReadAllText("mediatheek.sql"), oCon)
+                oCmd.ExecuteNonQuery()
             End Using
         End Using
-    End Function
+    End Sub
 
 End Module
