@@ -42,7 +42,11 @@ Public Class frmAlbumToevoegen
     End Sub
 
     Private Sub frmAlbumToevoegen_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
-
+        ' Mono validates every field when a form closes, and the main window every field of the
+        ' screens inside it. As on Windows, an empty year or duration does not keep this screen open.
+        e.Cancel = False
+        Me.txtNieuwAlbumProductieJaar.CausesValidation = False
+        Me.txtDuurLied.CausesValidation = False
     End Sub
 
     Private Sub chbNieuweGroep_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chbNieuweGroep.CheckedChanged

@@ -60,7 +60,12 @@ Public Class frmAlbumWijzigen
     Private Sub frmAlbumWijzigen_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         ' Answering Yes cancels the close even when the save succeeds. The next close no longer
         ' prompts, because mbUitgevoerd is then True.
+        ' Mono validates every field when a form closes, and the main window every field of the
+        ' screens inside it. As on Windows, an empty year or duration does not keep this screen open.
+        e.Cancel = False
         Me.CheckUitgevoerdOpDatabase(e)
+        Me.txtWijzigAlbumProductieJaar.CausesValidation = e.Cancel
+        Me.txtDuurLied.CausesValidation = e.Cancel
     End Sub
 
     Private Sub chbNieuweGroep_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chbNieuweGroep.CheckedChanged

@@ -56,7 +56,7 @@ Public Class AlbumTests
         Klik(oToevoegen, "btnNieuwAlbum")
         AlbumInvoeren(oToevoegen, "Definitely Maybe", "Pop", "Rek: 1 Vak: 1 Schap: 1 Max: 10 CDs", "Oasis", "5", "Supersonic=4:44")
         Klik(oToevoegen, "btnNieuwAlbum")
-        oToevoegen.Dispose()
+        oToevoegen.Close()
     End Sub
 
     Private Shared Function Liedjes(ByVal sAlbumId As String) As String
@@ -95,6 +95,9 @@ Public Class AlbumTests
         Dim oAlbum As clsAlbum = clsAlbumDA.GetAlbumByID("1")(0)
         Assert.Equal("Parklife 1995 Food 2 2 1", String.Join(" ", oAlbum.AlbumNaam, oAlbum.ProductieJaar, oAlbum.Productiehuis, oAlbum.AantalLiedjes, oAlbum.GenreId, oAlbum.LocatieId))
         Assert.Equal("Parklife 1995 Food 2 Rock 1 1|The Great Escape 1995 Food 1 Pop 1 2", Rijen(oBeheer, "lvwAlbums"))
+        ' After a save the screen's fields are empty again, and it closes so.
+        oToevoegen.Close()
+        Assert.True(oToevoegen.IsDisposed)
     End Sub
 
     <Fact>
@@ -147,12 +150,22 @@ Public Class AlbumTests
     Public Sub Wijzigen_SluitenMetOnopgeslagenWijzigingen_VraagtEerst()
         TweeAlbums()
         Dim oWijzigen As Form = Tonen(New frmAlbumWijzigen("2"))
-        ' Mono validates every field when a screen closes, and an empty duration is refused.
-        Typ(oWijzigen, "txtDuurLied", "0:00")
         Using oDialogen As New Dialogen(DialogResult.No)
             oWijzigen.Close()
             Assert.Contains("De veranderingen zijn nog niet uitgevoerd", oDialogen.ToString)
         End Using
+        Assert.True(oWijzigen.IsDisposed)
+
+        ' Yes saves and keeps the screen open, and its empty duration is still refused.
+        oWijzigen = Tonen(New frmAlbumWijzigen("2"))
+        Typ(oWijzigen, "txtWijzigAlbumNaam", "Be Here Now")
+        Using New Dialogen(DialogResult.Yes)
+            oWijzigen.Close()
+        End Using
+        Assert.Equal("Be Here Now", CType(clsAlbumDA.GetAlbumByID("2")(0), clsAlbum).AlbumNaam)
+        Assert.False(oWijzigen.IsDisposed)
+        Assert.False(oWijzigen.ValidateChildren())
+        oWijzigen.Close()
         Assert.True(oWijzigen.IsDisposed)
     End Sub
 
@@ -254,7 +267,6 @@ Public Class AlbumTests
             Assert.Contains("Gelieve een naam in te vullen", oDialogen.ToString)
         End Using
         Assert.Equal("Parklife", CType(clsAlbumDA.GetAlbumByID("1")(0), clsAlbum).AlbumNaam)
-        Typ(oWijzigen, "txtDuurLied", "0:00")
         Typ(oWijzigen, "txtWijzigAlbumNaam", "Parklife")
         Using New Dialogen(DialogResult.No)
             oWijzigen.Close()

@@ -84,10 +84,6 @@ Public Class StartTests
         Assert.NotEqual(oHoofd.MdiChildren(0).Top, oHoofd.MdiChildren(1).Top)
         MenuItem(oHoofd, "Help").PerformClick()
 
-        ' Mono validates every field of every screen on closing, and the album screen refuses an
-        ' empty year and duration, as a user would find.
-        Typ(Open(Of frmAlbumToevoegen)(), "txtNieuwAlbumProductieJaar", "1999")
-        Typ(Open(Of frmAlbumToevoegen)(), "txtDuurLied", "3:00")
         MenuItem(oHoofd, "Afsluiten").PerformClick()
         Application.DoEvents()
         Assert.Empty(Application.OpenForms)
