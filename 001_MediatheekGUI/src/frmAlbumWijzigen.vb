@@ -61,7 +61,8 @@ Public Class frmAlbumWijzigen
         ' Answering Yes cancels the close even when the save succeeds. The next close no longer
         ' prompts, because mbUitgevoerd is then True.
         ' Mono validates every field when a form closes, and the main window every field of the
-        ' screens inside it. As on Windows, an empty year or duration does not keep this screen open.
+        ' screens inside it. As on Windows, an empty year or duration does not keep this screen open;
+        ' a screen that stays open keeps checking them.
         e.Cancel = False
         Me.CheckUitgevoerdOpDatabase(e)
         Me.txtWijzigAlbumProductieJaar.CausesValidation = e.Cancel
