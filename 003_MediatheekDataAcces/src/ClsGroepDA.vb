@@ -43,7 +43,7 @@ Public Class clsGroepDA
 
 #Region "Return volgend groep_id"
     ''' <summary>
-    ''' The next id is the highest GroepId plus one. An empty table or a failing query gives 1.
+    ''' The next id is the highest GroepId plus one. An empty table gives 1; a failing query throws.
     ''' </summary>
     Public Shared Function getVolgendGroepId() As Integer
         Try
@@ -54,7 +54,7 @@ Public Class clsGroepDA
 
                 iGroepID = Convert.ToInt32(clsDatabase.ExecuteScalar(sScalar))
 
-            Catch
+            Catch ex As InvalidCastException
                 iGroepID = 0
             End Try
 
@@ -127,8 +127,11 @@ Public Class clsGroepDA
         oCommand.Parameters.Add(oGroepNaamParam)
         oCommand.Parameters.Add(oAantalLedenParam)
 
-        oCommand.ExecuteNonQuery()
-        oConnection.Close()
+        Try
+            oCommand.ExecuteNonQuery()
+        Finally
+            oConnection.Close()
+        End Try
 
     End Sub
 #End Region

@@ -47,8 +47,8 @@ Public Class clsLiedDA
 
 #Region "return volgend lied id"
     ''' <summary>
-    ''' The next id is the highest LiedID plus one; for example, 41 gives 42. An empty table or
-    ''' a failing query yields 0 here, and so id 1.
+    ''' The next id is the highest LiedID plus one; for example, 41 gives 42. An empty table
+    ''' yields 0 here, and so id 1; a failing query throws.
     ''' </summary>
     Public Shared Function getVolgendLiedId() As Integer
         Try
@@ -59,7 +59,7 @@ Public Class clsLiedDA
 
                 iLiedID = Convert.ToInt32(clsDatabase.ExecuteScalar(sScalar))
 
-            Catch
+            Catch ex As InvalidCastException
                 iLiedID = 0
             End Try
 
@@ -124,8 +124,11 @@ Public Class clsLiedDA
         oCommand.Parameters.Add(oDuurParam)
 
 
-        oCommand.ExecuteNonQuery()
-        oConnection.Close()
+        Try
+            oCommand.ExecuteNonQuery()
+        Finally
+            oConnection.Close()
+        End Try
 
     End Sub
 
@@ -137,6 +140,7 @@ Public Class clsLiedDA
             Dim sConnectionString As String = _
                 System.Configuration.ConfigurationSettings.AppSettings("ConnectionString")
             Dim oConnection As New OleDbConnection(sConnectionString)
+            oConnectie = oConnection
             oConnection.Open()
             Dim oCommand As OleDbCommand = oConnection.CreateCommand
 
@@ -177,6 +181,7 @@ Public Class clsLiedDA
             Dim sConnectionString As String = _
                 System.Configuration.ConfigurationSettings.AppSettings("ConnectionString")
             Dim oConnection As New OleDbConnection(sConnectionString)
+            oConnectie = oConnection
             oConnection.Open()
             Dim oCommand As OleDbCommand = oConnection.CreateCommand
 

@@ -259,8 +259,11 @@ Public Class clsLocatieDA
         oCommand.Parameters.Add(oSoortParam)
         oCommand.Parameters.Add(oMaxParam)
 
-        oCommand.ExecuteNonQuery()
-        oConnection.Close()
+        Try
+            oCommand.ExecuteNonQuery()
+        Finally
+            oConnection.Close()
+        End Try
 
     End Sub
     ''' <summary>
@@ -273,13 +276,13 @@ Public Class clsLocatieDA
             Dim iLocatieid As Integer
             Dim sScalar As String
             sScalar = "SELECT MAX(LocatieId) FROM tblLocatie"
-            ' An empty table or any failing query ends with 0 here, so the first id handed out
-            ' is 1.
+            ' An empty table gives NULL, which ends with 0 here, so the first id handed out is 1.
+            ' A failing query throws.
             Try
 
                 iLocatieid = Convert.ToInt32(clsDatabase.ExecuteScalar(sScalar))
 
-            Catch
+            Catch ex As InvalidCastException
                 iLocatieid = 0
             End Try
 
@@ -304,6 +307,7 @@ Public Class clsLocatieDA
             Dim sConnectionString As String = _
                 System.Configuration.ConfigurationSettings.AppSettings("ConnectionString")
             Dim oConnection As New OleDbConnection(sConnectionString)
+            oConnectie = oConnection
             oConnection.Open()
             Dim oCommand As OleDbCommand = oConnection.CreateCommand
 
@@ -353,6 +357,7 @@ Public Class clsLocatieDA
             Dim sConnectionString As String = _
                 System.Configuration.ConfigurationSettings.AppSettings("ConnectionString")
             Dim oConnection As New OleDbConnection(sConnectionString)
+            oConnectie = oConnection
             oConnection.Open()
             Dim oCommand As OleDbCommand = oConnection.CreateCommand
 

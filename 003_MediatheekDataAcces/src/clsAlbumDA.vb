@@ -336,25 +336,28 @@ Public Class clsAlbumDA
         oCommand.Parameters.Add(pFoto)
 
         'command uitvoeren
-        oCommand.ExecuteNonQuery()
-        'connectie sluiten
-        oConnection.Close()
+        Try
+            oCommand.ExecuteNonQuery()
+        Finally
+            'connectie sluiten
+            oConnection.Close()
+        End Try
 
     End Sub
 
     ''' <summary>
-    ''' Returns the highest AlbumId plus one, e.g. a maximum of 41 gives 42. If reading or
-    ''' converting the maximum fails, it counts as 0, so the first id is 1.
+    ''' Returns the highest AlbumId plus one, e.g. a maximum of 41 gives 42. An empty table's NULL
+    ''' maximum counts as 0, so the first id is 1.
     ''' </summary>
     Public Shared Function getVolgendAlbumId() As Integer
         Try
             Dim iMaxId As Integer
             Dim sSQLGetMaxTypeId As String = "SELECT MAX(AlbumId) FROM tblAlbum"
             Try
-                ' Any exception from the query or the conversion is swallowed here and
-                ' replaced by 0 instead of reaching the caller.
+                ' Only the conversion of an empty table's NULL is replaced by 0; an error of the
+                ' query reaches the caller.
                 iMaxId = Convert.ToInt32(clsDatabase.ExecuteScalar(sSQLGetMaxTypeId))
-            Catch ex As Exception
+            Catch ex As InvalidCastException
                 iMaxId = 0
             End Try
             'nieuw id is maxId + 1

@@ -87,7 +87,8 @@ Public Class clsDatabase
 
             Return dtResults
         Finally
-            ReleaseConnection(oCmd.Connection)
+            ' oCmd stays Nothing when the connection could not be opened; that error goes on.
+            If Not oCmd Is Nothing Then ReleaseConnection(oCmd.Connection)
         End Try
 
     End Function
@@ -101,9 +102,14 @@ Public Class clsDatabase
         Dim oCmd As OleDbCommand = BuildCommand(sSQL, dbParams)
 
         ' CloseConnection closes the connection when the caller closes the reader. The caller must
-        ' always close it.
-        Dim oDR As OleDbDataReader = _
-            oCmd.ExecuteReader(CommandBehavior.CloseConnection)
+        ' always close it. When the reader cannot be made, the connection is released here.
+        Dim oDR As OleDbDataReader
+        Try
+            oDR = oCmd.ExecuteReader(CommandBehavior.CloseConnection)
+        Catch
+            ReleaseConnection(oCmd.Connection)
+            Throw
+        End Try
 
         Return oDR
 
@@ -121,7 +127,7 @@ Public Class clsDatabase
             Dim oRet As Object = oCmd.ExecuteScalar
             Return oRet
         Finally
-            ReleaseConnection(oCmd.Connection)
+            If Not oCmd Is Nothing Then ReleaseConnection(oCmd.Connection)
         End Try
 
     End Function
@@ -136,7 +142,7 @@ Public Class clsDatabase
             oCmd = BuildCommand(sSQL, dbParams)
             oCmd.ExecuteNonQuery()
         Finally
-            ReleaseConnection(oCmd.Connection)
+            If Not oCmd Is Nothing Then ReleaseConnection(oCmd.Connection)
         End Try
 
     End Sub

@@ -123,9 +123,11 @@ Public Class clsGenreDA
         oCommand.Parameters.Add(oGenreId)
         oCommand.Parameters.Add(oGenreNaam)
 
-        oCommand.ExecuteNonQuery()
-
-        oConnection.Close()
+        Try
+            oCommand.ExecuteNonQuery()
+        Finally
+            oConnection.Close()
+        End Try
     End Sub
 
     ''' <summary>
@@ -136,10 +138,10 @@ Public Class clsGenreDA
             Dim sSql As String = "SELECT MAX(GenreId) FROM tblGenre"
             Dim nVolgendeID As Integer
             Try
-                ' On an empty table MAX returns DBNull and Convert.ToInt32 throws. That failure,
-                ' like any other here, counts as 0, so the first id becomes 1.
+                ' On an empty table MAX returns DBNull and Convert.ToInt32 throws. That failure
+                ' counts as 0, so the first id becomes 1.
                 nVolgendeID = Convert.ToInt32(clsDatabase.ExecuteScalar(sSql))
-            Catch
+            Catch ex As InvalidCastException
                 nVolgendeID = 0
             End Try
             Return nVolgendeID + 1

@@ -52,9 +52,11 @@ Public Class clsLoginDA
         cmd.Parameters.Add(pUserName)
         cmd.Parameters.Add(pUserPassword)
 
-        cmd.ExecuteNonQuery()
-
-        cnn.Close()
+        Try
+            cmd.ExecuteNonQuery()
+        Finally
+            cnn.Close()
+        End Try
     End Sub
 
     Private Shared Function getVolgendUserId() As Integer
@@ -64,7 +66,7 @@ Public Class clsLoginDA
 
             Try
                 iId = Convert.ToInt32(clsDatabase.ExecuteScalar(sSQL))
-            Catch ex As Exception
+            Catch ex As InvalidCastException
                 iId = 0
             End Try
             Return (iId + 1)

@@ -201,9 +201,11 @@ Public Class clsOntlenerDA
         cmd.Parameters.Add(pTelefoon)
         cmd.Parameters.Add(pEmail)
 
-        cmd.ExecuteNonQuery()
-
-        cnn.Close()
+        Try
+            cmd.ExecuteNonQuery()
+        Finally
+            cnn.Close()
+        End Try
     End Sub
 
     Private Shared Function getVolgendOntlenerId() As Integer
@@ -215,7 +217,7 @@ Public Class clsOntlenerDA
             Try
                 ' we hebben reeds ontleners
                 iId = Convert.ToInt32(clsDatabase.ExecuteScalar(sSQL))
-            Catch ex As Exception
+            Catch ex As InvalidCastException
                 ' geen ontleners
                 iId = 0
             End Try

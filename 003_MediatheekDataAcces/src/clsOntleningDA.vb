@@ -215,10 +215,12 @@ Public Class clsOntleningDA
         oOleDbCommand.Parameters.Add(oInBezitParameter)
 
         'voer uit
-        oOleDbCommand.ExecuteNonQuery()
-
-        'sluit connectie
-        oOleDbConnection.Close()
+        Try
+            oOleDbCommand.ExecuteNonQuery()
+        Finally
+            'sluit connectie
+            oOleDbConnection.Close()
+        End Try
 
     End Sub
 
@@ -235,7 +237,7 @@ Public Class clsOntleningDA
 
                 iMaxID = Convert.ToInt32(clsDatabase.ExecuteScalar(sSql))
 
-            Catch
+            Catch ex As InvalidCastException
                 iMaxID = 0
 
             End Try

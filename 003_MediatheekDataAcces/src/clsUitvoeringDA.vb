@@ -76,7 +76,7 @@ Public Class clsUitvoeringDA
                 ' On an empty table MAX returns NULL, and converting DBNull throws. The Catch
                 ' below then makes the first ID 1.
                 iMaxID = Convert.ToInt32(clsDatabase.ExecuteScalar(sSql))
-            Catch
+            Catch ex As InvalidCastException
                 iMaxID = 0
             End Try
             Return iMaxID + 1
@@ -115,10 +115,12 @@ Public Class clsUitvoeringDA
         oOleDbCommand.Parameters.Add(oAlbumIDParameter)
 
         'voer uit
-        oOleDbCommand.ExecuteNonQuery()
-
-        'sluit connectie
-        oOleDbConnection.Close()
+        Try
+            oOleDbCommand.ExecuteNonQuery()
+        Finally
+            'sluit connectie
+            oOleDbConnection.Close()
+        End Try
 
     End Sub
 

@@ -244,4 +244,19 @@ Public Class DataAccesTests
         oDR.Close()
     End Sub
 
+    <Fact>
+    Public Sub Database_DieNietOpengaat_GeeftZijnEigenFout()
+        IO.File.Delete("mediatheek-test.db")
+        IO.Directory.CreateDirectory("mediatheek-test.db")
+        Try
+            For Each oOproep As Action In New Action() {Sub() clsDatabase.GetDT("SELECT 1"), Sub() clsDatabase.ExecuteScalar("SELECT 1"), Sub() clsDatabase.ExecuteSQL("SELECT 1")}
+                Dim oFout As Exception = Record.Exception(oOproep)
+                Assert.NotNull(oFout)
+                Assert.IsNotType(Of NullReferenceException)(oFout)
+            Next
+        Finally
+            IO.Directory.Delete("mediatheek-test.db")
+        End Try
+    End Sub
+
 End Class
