@@ -125,7 +125,7 @@ Public Class clsAlbum
         ' & treats Nothing as an empty string, so this also works on an album built with the empty
         ' constructor. AantalLiedjes is not part of this text.
         Return "ALBUM ID: " & msAlbId & "  ALBUM NAAM:  " & msAlbNaam & "  " & _
-            "PRODUCTIE JAAR:  " & msProdJaar & "  SOORT:  " & msProdHuis & "  " & _
+            "PRODUCTIE JAAR:  " & msProdJaar & "  PRODUCTIE HUIS:  " & msProdHuis & "  " & _
             "GENRE ID:  " & msGenreId & "  " & _
             "LOCATIE ID:  " & msLocId & "  " & _
             "FOTO PATH:  " & msFoto
