@@ -15,9 +15,12 @@ Public Class frmStatestiek
     Dim moExcellApp As excel.Application
 
     Private Sub frmStatestiek_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' The culture is set for the whole UI thread, so it stays en-US after this form loads.
+        ' The culture is en-US while Excel is driven, and the program's own again at the end.
+        Dim oCultuur As System.Globalization.CultureInfo = System.Threading.Thread.CurrentThread.CurrentCulture
         System.Threading.Thread.CurrentThread.CurrentCulture = New System.Globalization.CultureInfo("en-US")
 
+        ' Excel processes that were running already, such as the user's own, are left alone.
+        Dim aExcelVooraf() As Process = Process.GetProcessesByName("EXCEL")
         moExcellApp = New excel.Application
         moExcellApp.Visible = False
 
@@ -99,14 +102,8 @@ Public Class frmStatestiek
 
         'Export the chart as picture
         Dim straatswat As String = "\images\OntlenersPerGemeente.gif"
-
-        ' Dir returns an empty string when the file is missing, so the chart is exported only on
-        ' the first load.
-        Dim retval As String = Dir(Application.StartupPath & straatswat)
-
-        If retval = "" Then 'picture is not yet exported?
-            oBook.ActiveChart.Export(Application.StartupPath & straatswat)  'defaults filter = fitGIF
-        End If
+        ' The chart is exported on every load, so the picture shows the current figures.
+        oBook.ActiveChart.Export(Application.StartupPath & straatswat)  'defaults filter = fitGIF
         ' The workbook is closed unsaved, so the saved file holds the data but not the chart.
         oBook.Close(False)
 
@@ -120,7 +117,10 @@ Public Class frmStatestiek
         moExcellApp.Workbooks.Close()
         moExcellApp.Quit()
 
-        ' delete excel proces
-        Process.GetProcessesByName("EXCEL")(0).Kill()
+        ' delete excel proces: the one this load started, if Quit did not end it
+        For Each oProces As Process In Process.GetProcessesByName("EXCEL")
+            If Not Array.Exists(aExcelVooraf, Function(p) p.Id = oProces.Id) Then oProces.Kill()
+        Next
+        System.Threading.Thread.CurrentThread.CurrentCulture = oCultuur
     End Sub
 End Class

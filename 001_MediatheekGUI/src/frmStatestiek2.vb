@@ -13,8 +13,12 @@ Public Class frmStatestiek2
 
     Dim moExcellApp As excel.Application
     Private Sub frmStatestiek2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' The culture is en-US while Excel is driven, and the program's own again at the end.
+        Dim oCultuur As System.Globalization.CultureInfo = System.Threading.Thread.CurrentThread.CurrentCulture
         System.Threading.Thread.CurrentThread.CurrentCulture = New System.Globalization.CultureInfo("en-US")
 
+        ' Excel processes that were running already, such as the user's own, are left alone.
+        Dim aExcelVooraf() As Process = Process.GetProcessesByName("EXCEL")
         moExcellApp = New excel.Application
         moExcellApp.Visible = False
 
@@ -98,12 +102,8 @@ Public Class frmStatestiek2
 
         'Export the chart as picture
         Dim straatswat As String = "\images\LiedjesPerGenre.gif"
-        Dim retval As String = Dir(Application.StartupPath & straatswat)
-        ' An existing picture is reused as is, so the chart is exported only when the file is
-        ' missing.
-        If retval = "" Then 'picture is not yet exported?
-            oBook.ActiveChart.Export(Application.StartupPath & straatswat)  'defaults filter = fitGIF
-        End If
+        ' The chart is exported on every load, so the picture shows the current figures.
+        oBook.ActiveChart.Export(Application.StartupPath & straatswat)  'defaults filter = fitGIF
         oBook.Close(False)
 
         If Not Me.picGrafiek.Image Is Nothing Then
@@ -115,8 +115,11 @@ Public Class frmStatestiek2
 
         moExcellApp.Quit()
 
-        ' delete excel proces
-        Process.GetProcessesByName("EXCEL")(0).Kill()
+        ' delete excel proces: the one this load started, if Quit did not end it
+        For Each oProces As Process In Process.GetProcessesByName("EXCEL")
+            If Not Array.Exists(aExcelVooraf, Function(p) p.Id = oProces.Id) Then oProces.Kill()
+        Next
+        System.Threading.Thread.CurrentThread.CurrentCulture = oCultuur
 
     End Sub
 End Class

@@ -93,24 +93,33 @@ Public Class RapportTests
         Return File.ReadAllText(Application.StartupPath & "\files\" & sNaam).Replace(vbTab, "=").Replace(vbLf, " ").Trim()
     End Function
 
+    ''' <summary>
+    ''' Shows a statistics screen while the user has an Excel of his own open, which stays open.
+    ''' </summary>
     Private Shared Function Statistiek(ByVal oForm As Form, ByVal sPrent As String) As Date
         Dim sPad As String = Application.StartupPath & "\images\" & sPrent
+        Dim oEigenExcel As New Microsoft.Office.Interop.Excel.Application
+        Dim oEigen As Process = Process.GetProcessesByName("EXCEL").Single()
         Tonen(oForm)
         Assert.Equal(New Drawing.Size(480, 320), Veld(Of PictureBox)(oForm, "picGrafiek").Image.Size)
         Threading.Thread.Sleep(200)
-        Assert.Empty(Process.GetProcessesByName("EXCEL"))
+        Assert.Equal(oEigen.Id, Process.GetProcessesByName("EXCEL").Single().Id)
+        oEigen.Kill()
+        oEigen.WaitForExit()
         Return File.GetLastWriteTime(sPad)
     End Function
 
     <Fact>
-    Public Sub LiedjesPerGenre_BladEnGrafiek_PrentHergebruikt()
+    Public Sub LiedjesPerGenre_BladEnGrafiek_NieuwBijElkeOpening()
         File.Delete(Application.StartupPath & "\images\LiedjesPerGenre.gif")
         Dim oBeheer As Form = Tonen(New frmAlbumBeheer)
         Klik(oBeheer, "btnAlbumStatistiek")
         Dim dGemaakt As Date = Statistiek(Open(Of frmStatestiek2)(), "LiedjesPerGenre.gif")
         Assert.Equal("Rock=2 Blues=4", Blad("LiedjesPerGenre.xls"))
         Threading.Thread.Sleep(1100)
-        Assert.Equal(dGemaakt, Statistiek(New frmStatestiek2, "LiedjesPerGenre.gif"))
+        AlbumMetLiedjes("Modern Life Is Rubbish", "1993", "1", "1", "1", 1)
+        Assert.NotEqual(dGemaakt, Statistiek(New frmStatestiek2, "LiedjesPerGenre.gif"))
+        Assert.Equal("Pop=1 Rock=2 Blues=4", Blad("LiedjesPerGenre.xls"))
     End Sub
 
     <Fact>
@@ -118,8 +127,11 @@ Public Class RapportTests
         File.Delete(Application.StartupPath & "\images\OntlenersPerGemeente.gif")
         Dim oBeheer As Form = Tonen(New frmOntlenerBeheer)
         Klik(oBeheer, "btnStatestiekTonen")
-        Statistiek(Open(Of frmStatestiek)(), "OntlenersPerGemeente.gif")
+        Dim dGemaakt As Date = Statistiek(Open(Of frmStatestiek)(), "OntlenersPerGemeente.gif")
         Assert.Equal("Brugge=2 Gent=1", Blad("OntlenersPerGemeents.xls"))
+        Threading.Thread.Sleep(1100)
+        clsOntlenerDA.VoegOntlener(New clsOntlener("0", "Lies", "Claes", "Kouter 7", "9000", "Gent", "2/2/1992", "091111111", "lies@gent.be"))
+        Assert.NotEqual(dGemaakt, Statistiek(New frmStatestiek, "OntlenersPerGemeente.gif"))
     End Sub
 
 End Class
