@@ -314,10 +314,9 @@ Public Class frmAlbumOpzoeken
             lviAlbum.SubItems.Add(oAlbum.ProductieJaar)
             lviAlbum.SubItems.Add(oAlbum.Productiehuis)
             lviAlbum.SubItems.Add(oAlbum.AlbumId)
-            ' Genre lookup is by position: a GenreId of "3" reads arlGenres(2), so this relies on
-            ' GetGenres listing genre n at index n - 1.
-            Dim oGenre As clsGenre = CType(arlGenres(Convert.ToInt32(oAlbum.GenreId) - 1), clsGenre)
-            lviAlbum.SubItems.Add(oGenre.ToString)
+            ' The genre is looked up by its id; a GenreId that matches no genre is shown as is.
+            Dim oGenre As clsGenre = clsGenreDA.GetGenreByGenreID(oAlbum.GenreId)
+            lviAlbum.SubItems.Add(If(oGenre Is Nothing, oAlbum.GenreId, oGenre.ToString))
             lvwResultaten.Items.Add(lviAlbum)
         Next
 

@@ -97,12 +97,10 @@ Public Class frmAlbumBeheer
             oLvwItem.SubItems.Add(oAlbum.ProductieJaar)
             oLvwItem.SubItems.Add(oAlbum.Productiehuis)
             oLvwItem.SubItems.Add(oAlbum.AantalLiedjes)
-            ' Looks up the genre by position, not by key. GenreId "3" reads index 2, so this
-            ' assumes GetGenres returns genres in id order starting at 1 with no gaps. A missing
-            ' or unknown id throws ArgumentOutOfRangeException.
-            oGenre = CType(alGenre.Item(Convert.ToInt32(oAlbum.GenreId) - 1), clsGenre)
+            ' Looks up the genre by its id. An id that matches no genre is shown as is.
+            oGenre = clsGenreDA.GetGenreByGenreID(oAlbum.GenreId)
             ' The Genre column holds the genre's display text, not its id.
-            oLvwItem.SubItems.Add(oGenre.ToString)
+            oLvwItem.SubItems.Add(If(oGenre Is Nothing, oAlbum.GenreId, oGenre.ToString))
             oLvwItem.SubItems.Add(oAlbum.LocatieId)
             oLvwItem.SubItems.Add(oAlbum.AlbumId)
             lvwAlbums.Items.Add(oLvwItem)

@@ -93,9 +93,8 @@ Public Class frmAlbumToevoegen
     Private Sub cboNieuwAlbumGenre_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboNieuwAlbumGenre.SelectedIndexChanged
 
         If cboNieuwAlbumGenre.SelectedIndex <> -1 Then
-            ' The genre ID is stored as list position plus one, converted to a string. Index 0
-            ' gives "1".
-            mUitvoeringGenreID = cboNieuwAlbumGenre.SelectedIndex + 1
+            ' The genre ID is the chosen genre's own id.
+            mUitvoeringGenreID = CType(cboNieuwAlbumGenre.SelectedItem, clsGenre).GenreID
         End If
 
     End Sub
@@ -183,9 +182,10 @@ Public Class frmAlbumToevoegen
                 mUitvoeringGroepID = oGroep.GroepID
             End If
         Catch ex As Exception
-            ' Errors are shown and swallowed here, so voerUitOpDatabase still goes on to store
-            ' the album and songs afterwards.
+            ' Errors are shown and passed on, so voerUitOpDatabase stores no album and songs
+            ' without their group.
             MsgBox(ex.ToString, 0, "Er tradt een fout op bij het toevoegen van de artiestgegevens in de database")
+            Throw
         End Try
     End Sub
 
@@ -252,12 +252,13 @@ Public Class frmAlbumToevoegen
             ' stored.
             liedID = clsLiedDA.getVolgendLiedId
             oLied = New clsLied(liedID, liedTitel, liedDuur)
-            ' A failed song insert is shown and then skipped over. The performance for that
-            ' song is still attempted, and the loop goes on with the next song.
+            ' A failed song insert is shown and then skipped over, with no performance for that
+            ' song, and the loop goes on with the next song.
             Try
                 clsLiedDA.VoegLiedToe(oLied)
             Catch ex As Exception
                 MsgBox(ex.ToString, 0, "Er tradt een fout op bij het toevoegen van de liedjes in de database " & s.Text & " " & s.SubItems.Item(1).Text & " .")
+                Continue For
             End Try
             'hier moeten ook de uitvoeringen aan de database toegevoegd worden(waarin de liedjes worden toe gekoppeld aan de artiestgroep)
             Try
@@ -277,10 +278,9 @@ Public Class frmAlbumToevoegen
             Dim uitvoeringID, groepID, liedID, genreID, albumID As String
 
             If cboNieuwAlbumGenre.SelectedIndex <> -1 Then
-                ' The genre ID is recomputed for every song as list position plus one, so
-                ' index 2 gives "3". This replaces the value albumUitvoerenOpDatabase took
-                ' from the clsGenre object.
-                mUitvoeringGenreID = cboNieuwAlbumGenre.SelectedIndex + 1
+                ' The genre ID is taken for every song from the chosen clsGenre object, as
+                ' albumUitvoerenOpDatabase does.
+                mUitvoeringGenreID = CType(cboNieuwAlbumGenre.SelectedItem, clsGenre).GenreID
             Else
                 ' With no genre chosen, the performances get genre "1".
                 mUitvoeringGenreID = 1  'als er geen genre gekozen is wordt automatisch het eerste genre genomen
@@ -337,6 +337,8 @@ Public Class frmAlbumToevoegen
         Catch ex As Exception
 
             MessageBox.Show("Er tradt een onverwachte fout op bij het toevoegen van het Album")
+            ' Passed on, so voerUitOpDatabase stores no songs and performances for a missing album.
+            Throw
 
         End Try
     End Sub
@@ -386,6 +388,11 @@ Public Class frmAlbumToevoegen
 
     Private Function Validatie() As Boolean
 
+        ' Without a genre nothing is stored.
+        If cboNieuwAlbumGenre.SelectedIndex = -1 Then
+            MessageBox.Show("Kies een albumgenre")
+            Return False
+        End If
         ' VB "And" does not short-circuit, so ControleerLocatie runs and may show its own
         ' message even when checkFieldsNotEmpty already failed. If either check fails, the
         ' function returns the default False.

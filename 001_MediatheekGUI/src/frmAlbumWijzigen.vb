@@ -175,7 +175,6 @@ Public Class frmAlbumWijzigen
         ' fails.
         If Me.Validatie() And clsValidatie.checkValidString(Me.txtWijzigAlbumNaam.Text) Then
             Me.voerUitOpDatabase()
-            mbUitgevoerd = True
         End If
     End Sub
 #End Region
@@ -297,21 +296,21 @@ Public Class frmAlbumWijzigen
         Try
             'genre ok voor database
             If Me.cboWijzigAlbumGenre.SelectedIndex <> -1 Then
-                ' The genre ID comes from the list position plus one. The third entry (index 2)
-                ' becomes ID "3". This only holds while the list order matches IDs numbered from
-                ' 1. With no selection the variable stays Nothing.
-                sAangepasteGenreId = Me.cboWijzigAlbumGenre.SelectedIndex + 1
+                ' The genre ID is the chosen genre's own id. With no selection the variable stays
+                ' Nothing.
+                sAangepasteGenreId = CType(Me.cboWijzigAlbumGenre.SelectedItem, clsGenre).GenreID
             End If
             'groep OK voor database
             If Me.cboGroepNaam.SelectedIndex <> -1 Then
-                ' The group ID follows the same rule, position plus one, so a list out of ID order
-                ' gives the wrong group.
-                sAangepasteGroepId = Me.cboGroepNaam.SelectedIndex + 1
+                ' The group ID is likewise the chosen group's own id.
+                sAangepasteGroepId = CType(Me.cboGroepNaam.SelectedItem, clsGroep).GroepID
             End If
             Dim oUitvoering As New clsUitvoering(clsUitvoeringDA.getVolgendUitvoeringId, sAangepasteGroepId, oLied.LiedID, sAangepasteGenreId, Me.mGegevenAlbum.AlbumId)
             clsUitvoeringDA.VoegUitvoeringToe(oUitvoering)
         Catch ex As Exception
-            MessageBox.Show("Er tradt een fout op bij het toevoegen van de uitvoeringen in de database")
+            ' The song's row, added last, goes again, as the song is not on the album.
+            Me.lvwLiedjes.Items.RemoveAt(Me.lvwLiedjes.Items.Count - 1)
+            MsgBox(ex.ToString, , "Er tradt een fout op bij het toevoegen van de uitvoeringen in de database")
         End Try
     End Sub
 
@@ -321,11 +320,11 @@ Public Class frmAlbumWijzigen
             For Each lvwItem As ListViewItem In Me.lvwLiedjes.Items
                 'genre ok voor database
                 If Me.cboWijzigAlbumGenre.SelectedIndex <> -1 Then
-                    sAangepasteGenreId = Me.cboWijzigAlbumGenre.SelectedIndex + 1
+                    sAangepasteGenreId = CType(Me.cboWijzigAlbumGenre.SelectedItem, clsGenre).GenreID
                 End If
                 'groep OK voor database
                 If Me.cboGroepNaam.SelectedIndex <> -1 Then
-                    sAangepasteGroepId = Me.cboGroepNaam.SelectedIndex + 1
+                    sAangepasteGroepId = CType(Me.cboGroepNaam.SelectedItem, clsGroep).GroepID
                 End If
                 ' The lied ID comes from column index 2, and each row gets a fresh uitvoering ID.
                 Dim oUitvoering As New clsUitvoering(clsUitvoeringDA.getVolgendUitvoeringId, sAangepasteGroepId, lvwItem.SubItems(2).Text, sAangepasteGenreId, Me.mGegevenAlbum.AlbumId)
@@ -366,8 +365,9 @@ Public Class frmAlbumWijzigen
             oAlbum = New clsAlbum(sId, sTitel, sJaar, sHuis, sAantal, sGenre, sLocatie, sPad)
             clsAlbumDA.WijzigAlbum(oAlbum)
             Me.mGegevenAlbum = oAlbum
-            ' Raised only when WijzigAlbum returned without an exception, so listeners can
-            ' refresh.
+            mbUitgevoerd = True
+            ' Set and raised only when WijzigAlbum returned without an exception, so closing
+            ' still asks after a failed save, and listeners can refresh.
             RaiseEvent AlbumGewijzigd()
         Catch ex As Exception
             MsgBox(ex.ToString, , "Er tradt een onverwachte fout op bij het wijzigen van het Album")
@@ -454,7 +454,6 @@ Public Class frmAlbumWijzigen
                     e.Cancel = True
                     If Me.Validatie = True Then
                         voerUitOpDatabase()
-                        mbUitgevoerd = True
                     End If
                 Case DialogResult.NO
             End Select
@@ -695,7 +694,6 @@ Public Class frmAlbumWijzigen
             ' uitvoeringen.
             groepUitvoerenOpDatabase()
             albumUitvoerenOpDatabase()
-            mbUitgevoerd = True
         Catch ex As Exception
             MsgBox(ex.ToString, , "Fout bij uitvoeren data op database.")
         End Try

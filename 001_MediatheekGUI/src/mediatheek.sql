@@ -18,7 +18,6 @@ CREATE TABLE tblAlbum_Ontlener (OntleningID INTEGER PRIMARY KEY, AlbumID INTEGER
 
 INSERT INTO tblUser VALUES (1, 'beheerder', 'Mediatheek1');
 
--- The album lists look a genre up by its position, so the ids run from 1 without gaps.
 INSERT INTO tblGenre VALUES (1, 'Pop');
 INSERT INTO tblGenre VALUES (2, 'Rock');
 INSERT INTO tblGenre VALUES (3, 'Jazz');

@@ -273,4 +273,40 @@ Public Class AlbumTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub GenresEnGroepenMetEenGat_OpHunIdGevonden()
+        TweeAlbums()
+        clsDatabase.ExecuteSQL("DELETE FROM tblGenre WHERE GenreID = 3")
+        Dim oToevoegen As Form = Tonen(New frmAlbumToevoegen)
+        AlbumInvoeren(oToevoegen, "Blue Lines", "Blues", "Rek: 1 Vak: 1 Schap: 1 Max: 10 CDs", "Massive Attack", "3", "Unfinished Sympathy=5:08")
+        Klik(oToevoegen, "btnNieuwAlbum")
+        oToevoegen.Close()
+        clsDatabase.ExecuteSQL("DELETE FROM tblGroep WHERE GroepID = 2")
+
+        Assert.Contains("Blue Lines 1995 Food 1 Blues 1 3", Rijen(Beheer(), "lvwAlbums"))
+        Dim oZoek As Form = Tonen(New frmAlbumOpzoeken)
+        Zoeken(oZoek, 0, "Blue")
+        Assert.Equal("Blue Lines 1995 Food 3 Blues", Rijen(oZoek, "lvwResultaten"))
+
+        Dim oWijzigen As Form = Tonen(New frmAlbumWijzigen("3"))
+        LiedToevoegen(oWijzigen, "Safe From Harm", "5:18", "cboLiedNaam")
+        Assert.Equal("Unfinished Sympathy/Massive Attack,Safe From Harm/Massive Attack", Liedjes("3"))
+        Assert.All(clsUitvoeringDA.GetUitvoeringenByAlbumID("3").Cast(Of clsUitvoering), Sub(u) Assert.Equal("5", u.GenreID))
+        Using New Dialogen(DialogResult.No)
+            oWijzigen.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Toevoegen_ZonderGekozenGroep_BewaartNiets()
+        Dim oToevoegen As Form = Tonen(New frmAlbumToevoegen)
+        AlbumInvoeren(oToevoegen, "Parklife", "Rock", "Rek: 1 Vak: 1 Schap: 1 Max: 10 CDs", "Blur", Nothing, "Girls and Boys=4:50")
+        Using oDialogen As New Dialogen
+            Klik(oToevoegen, "btnNieuwAlbum")
+            Assert.Contains("artiestgegevens", oDialogen.ToString)
+        End Using
+        Assert.Empty(clsAlbumDA.GetAlbums())
+        Assert.Empty(clsLiedDA.GetLiedjes())
+    End Sub
+
 End Class
