@@ -14,4 +14,12 @@ Public Class clsValidatie
         Return True
     End Function
 
+    ''' <summary>
+    ''' Een geheel getal van 1 tot 999, zonder teken, decimalen of spaties, zoals rek, vak, schap
+    ''' en max aantal van een locatie.
+    ''' </summary>
+    Public Shared Function checkGetal(ByVal sTekst As String) As Boolean
+        Return sTekst Like "[1-9]*" AndAlso Not sTekst Like "*[!0-9]*" AndAlso sTekst.Length < 4
+    End Function
+
 End Class

@@ -62,7 +62,7 @@ Public Class frmLocatieToevoegen
         MaxAantal = txtNieuweLocatieMaxAantal.Text
 
         ' Each field may hold at most 3 characters, which caps the values at 999; an empty field
-        ' passes here and is caught by the numeric check.
+        ' passes here and is caught by the number check.
         If Rek.Length < 4 And Vak.Length < 4 And Schap.Length < 4 And MaxAantal.Length < 4 Then
             Call controlenumeriek()
         Else
@@ -88,7 +88,8 @@ Public Class frmLocatieToevoegen
     End Sub
 
     Private Sub controlenumeriek()
-        If IsNumeric(txtNieuweLocatieRek.Text) And IsNumeric(txtNieuweLocatieVak.Text) And IsNumeric(txtNieuweLocatieSchap.Text) And IsNumeric(txtNieuweLocatieMaxAantal.Text) = True Then
+        ' Each value is a whole number from 1 to 999.
+        If clsValidatie.checkGetal(txtNieuweLocatieRek.Text) And clsValidatie.checkGetal(txtNieuweLocatieVak.Text) And clsValidatie.checkGetal(txtNieuweLocatieSchap.Text) And clsValidatie.checkGetal(txtNieuweLocatieMaxAantal.Text) = True Then
             Call controlebestaand()
         Else
             MsgBox("Gelieve geldige waarden in te geven !")

@@ -99,7 +99,7 @@ Partial Public Class frmLocatieWijzigen
         Dim aantal As String = txtWijzigLocatieMaxAantal.Text
 
         ' Only the text length is tested here: up to three characters pass, so "999" goes on and
-        ' "1000" is refused. Empty text also passes this test and is stopped later by IsNumeric.
+        ' "1000" is refused. Empty text also passes this test and is stopped by the number check.
         If aantal.Length < 4 Then
 
             controlegegevenswijzigen()
@@ -111,8 +111,8 @@ Partial Public Class frmLocatieWijzigen
 
     Private Sub controlegegevenswijzigen()
 
-        ' All four fields must be filled, with a numeric max aantal, before anything is written.
-        If IsNumeric(txtWijzigLocatieMaxAantal.Text) And (cboWijzigRek.Text <> "") And (cboWijzigVak.Text <> "") And _
+        ' All four fields must be filled, with a max aantal from 1 to 999, before anything is written.
+        If clsValidatie.checkGetal(txtWijzigLocatieMaxAantal.Text) And (cboWijzigRek.Text <> "") And (cboWijzigVak.Text <> "") And _
           (cboWijzigSchap.Text <> "") Then
 
             voeruitopdatabase2()

@@ -101,7 +101,7 @@ Public Class frmOntlenerWijzigen
     Private Sub controlegegevenswijzigen()
         ' Street, number, town, birth date and phone are required. E-mail and postcode may be
         ' empty.
-        If Me.txtWijzigOntStraat.Text.Equals("") = False And Me.txtWijzigOntNr.Text.Equals("") = False And Me.cboWijzigOntGemeente.Text.Equals("") = False And Me.dtpGeboorteDatum.Text.Equals("") = False And Me.txtWijzigOntTelefoon.Text.Equals("") = False Then
+        If Me.txtWijzigOntStraat.Text.Trim.Equals("") = False And Me.txtWijzigOntNr.Text.Trim.Equals("") = False And Me.cboWijzigOntGemeente.Text.Trim.Equals("") = False And Me.dtpGeboorteDatum.Text.Equals("") = False And Me.txtWijzigOntTelefoon.Text.Trim.Equals("") = False Then
             voeruitopdatabase()
         Else : MsgBox("Gelieve geldige waarden in te geven !")
         End If
@@ -113,9 +113,8 @@ Public Class frmOntlenerWijzigen
     Private Sub voeruitopdatabase()
         Dim VoorNaam As String = Me.cboWijzigOntVoorNaam.Text
         Dim AchterNaam As String = Me.cboWijzigOntAchterNaam.Text
-        ' Every borrower found under this name is written with the form's values, including the
-        ' shown Id.
-        Dim OntlenerLijst As ArrayList = DataAcces.clsOntlenerDA.GetOntleners3(AchterNaam, VoorNaam)
+        ' The borrower shown, found by its Id, is written with the form's values.
+        Dim OntlenerLijst As ArrayList = DataAcces.clsOntlenerDA.GetOntlenersById(Me.txtWijzigId.Text)
         Dim Ontlener As Data.clsOntlener
         For Each Ontlener In OntlenerLijst
             Try

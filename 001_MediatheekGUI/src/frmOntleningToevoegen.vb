@@ -196,10 +196,10 @@ Public Class frmOntleningToevoegen
             For Each lvwItem In lvwVoorOntlener.Items
                 strNaam = lvwItem.Text
                 lstAlbums = New ArrayList
-                lstAlbums = clsAlbumDA.GetAlbumByNaam(strNaam)
+                lstAlbums.Add(lvwItem.Tag)
                 ' Het albumid bemachtigen.
                 For Each objAlbum In lstAlbums
-                    ' If several albums share the name, the last one returned wins.
+                    ' The album is the one the row carries, also when several share its name.
                     intAlbumId = CInt(objAlbum.AlbumId)
                 Next objAlbum
             Next lvwItem
@@ -216,6 +216,8 @@ Public Class frmOntleningToevoegen
                 If objCtrlOntlening.OntlenerId = objOntleningToevoegen.OntlenerId And objCtrlOntlening.AlbumId = objOntleningToevoegen.AlbumId And objCtrlOntlening.DatumUit = objOntleningToevoegen.DatumUit Then
                     MsgBox("De ontlening die u wilt toevoegen bestaat al!")
                     allesledigen()
+                    ' The album leaves the right list, and is listed as available again.
+                    beschikbarealbumsopvullen()
                     intrichting = 1
                 End If
             Next objCtrlOntlening
@@ -226,6 +228,7 @@ Public Class frmOntleningToevoegen
                     clsOntleningDA.VoegOntleningToe(objOntleningGedaan)
                     ' controle op alles te lege doen.
                     allesledigen()
+                    toevoegidmeegeven()
                     RaiseEvent OntleningToegevoegd()
                 Catch ex As Exception
                     ' On failure the form keeps its values and no event is raised.

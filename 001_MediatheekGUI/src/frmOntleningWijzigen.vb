@@ -151,7 +151,8 @@ Public Class frmOntleningWijzigen
     End Sub
 
     Private Sub btnWijzigOntleningWijzig_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnWijzigOntleningWijzig.Click
-        If cboKiesOntlener.Text <> "" Then
+        ' A typed text that is no borrower from the list chooses none.
+        If cboKiesOntlener.Text <> "" And cboKiesOntlener.SelectedIndex <> -1 Then
             controletijd()
         Else
             MsgBox("Kies een ontlening aub!  ")
@@ -175,15 +176,15 @@ Public Class frmOntleningWijzigen
         ontlenerid = CInt(ontlener.Id)
         Dim uitgeleend As String
 
-        ' The whole check-and-save runs once per album in the borrowed list, so an empty list
-        ' saves nothing and one album saves once.
-        For i = lvwVanOntlener.Items.Count To 1 Step -1
+        ' The whole check-and-save runs once when the borrowed list holds an album, also when it
+        ' holds several, and an empty list saves nothing.
+        For i = Math.Min(lvwVanOntlener.Items.Count, 1) To 1 Step -1
             For Each item As ListViewItem In lvwVanOntlener.Items
                 Dim naam As String = item.Text
                 Dim listalbumid As New ArrayList
-                listalbumid = clsAlbumDA.GetAlbumByNaam(naam)
+                listalbumid.Add(item.Tag)
                 For Each album As clsAlbum In listalbumid
-                    ' When several albums share the name, the last one's id is kept.
+                    ' The album is the one the row carries, also when several share its name.
                     albumid = CInt(album.AlbumId)
                 Next
                 Dim listontleningen As ArrayList = clsOntleningDA.GetOntleningen
@@ -229,7 +230,7 @@ Public Class frmOntleningWijzigen
                 For Each item As ListViewItem In lvwVanOntlener.Items
                     naam = item.Text
                     Dim listalbumid As New ArrayList
-                    listalbumid = clsAlbumDA.GetAlbumByNaam(naam)
+                    listalbumid.Add(item.Tag)
                     For Each album As clsAlbum In listalbumid
                         albumid = CInt(album.AlbumId)
                         Dim ontlener As clsOntlener = CType(cboKiesOntlener.SelectedItem, clsOntlener)

@@ -86,14 +86,14 @@ Public Class OntleningTests
 
     <Fact>
     Public Sub OntlenerWijzigen_AchternaamDanVoornaam_WijzigingenBewaard()
-        Ontleners("Els Peeters", "Jan Janssens", "An Janssens")
+        Ontleners("Els Peeters", "An Janssens", "Jan Janssens", "An Janssens")
         Dim oBeheer As Form = Tonen(New frmOntlenerBeheer)
         Klik(oBeheer, "btnOntlenerwijzigen")
         Dim oWijzigen As Form = Open(Of frmOntlenerWijzigen)()
         Kies(oWijzigen, "cboWijzigOntAchterNaam", "Janssens")
-        Assert.Equal(2, Veld(Of ComboBox)(oWijzigen, "cboWijzigOntVoorNaam").Items.Count)
+        Assert.Equal(3, Veld(Of ComboBox)(oWijzigen, "cboWijzigOntVoorNaam").Items.Count)
         Kies(oWijzigen, "cboWijzigOntVoorNaam", "An")
-        Assert.Equal("3 Veldstraat 12 Gent 9000 091234567 an@gent.be", String.Join(" ", Veld(Of TextBox)(oWijzigen, "txtWijzigId").Text, _
+        Assert.Equal("4 Veldstraat 12 Gent 9000 091234567 an@gent.be", String.Join(" ", Veld(Of TextBox)(oWijzigen, "txtWijzigId").Text, _
             Veld(Of TextBox)(oWijzigen, "txtWijzigOntStraat").Text, Veld(Of TextBox)(oWijzigen, "txtWijzigOntNr").Text, Veld(Of ComboBox)(oWijzigen, "cboWijzigOntGemeente").Text, _
             Veld(Of TextBox)(oWijzigen, "txtWijzigOntPostcode").Text, Veld(Of TextBox)(oWijzigen, "txtWijzigOntTelefoon").Text, Veld(Of TextBox)(oWijzigen, "txtWijzigOntEmail").Text))
         Assert.Equal(#3/5/1990#, Veld(Of DateTimePicker)(oWijzigen, "dtpGeboorteDatum").Value.Date)
@@ -106,7 +106,7 @@ Public Class OntleningTests
             Klik(oWijzigen, "btnOntlenerWijzigenWijzigen")
             Assert.Empty(oDialogen.Teksten)
         End Using
-        Dim oOntlener As clsOntlener = clsOntlenerDA.GetOntlenersById("3")(0)
+        Dim oOntlener As clsOntlener = clsOntlenerDA.GetOntlenersById("4")(0)
         Assert.Equal("An Janssens Korenmarkt 1 0471123456 an.janssens@gent.be 5/03/1990", String.Join(" ", oOntlener.VoorNaam, oOntlener.AchterNaam, oOntlener.Adres, oOntlener.Telefoon, oOntlener.Email, oOntlener.GeboorteDatum))
         Assert.Contains("Janssens An Korenmarkt 1", Rijen(oBeheer, "lvwOntleners"))
         Assert.Equal("Veldstraat 12", CType(clsOntlenerDA.GetOntlenersById("2")(0), clsOntlener).Adres)
@@ -133,10 +133,11 @@ Public Class OntleningTests
     Public Sub NieuweOntlening_EenBeschikbaarAlbum_InDeLijst()
         Ontleners("An Janssens", "Jan Janssens", "Els Janssens")
         clsOntleningDA.VoegOntleningToe(New clsOntlening("0", "1", "1", #3/1/2026#, #3/15/2026#, "Neen"))
+        clsAlbumDA.VoegAlbumToe(New clsAlbum("0", "Maxinquaye", "2009", "Island", "1", "1", "1", ""))
         Dim oLijst As Form = Tonen(New frmOntleningen)
         Klik(oLijst, "btnNieuweOntlening")
         Dim oNieuw As Form = Open(Of frmOntleningToevoegen)()
-        Assert.Equal("Blue Lines|Maxinquaye", Rijen(oNieuw, "lvwBeschikbaar"))
+        Assert.Equal("Blue Lines|Maxinquaye|Maxinquaye", Rijen(oNieuw, "lvwBeschikbaar"))
 
         Kies(oNieuw, "cboKiesOntlener", "Janssens, Jan")
         Veld(Of DateTimePicker)(oNieuw, "dtpTijd").Value = #12/1/2026#
@@ -149,6 +150,7 @@ Public Class OntleningTests
         End Using
         Assert.Equal("Maxinquaye", Rijen(oNieuw, "lvwVoorOntlener"))
         Klik(oNieuw, "btnVoegOntleningToeVoegToe")
+        Assert.Equal("3", Veld(Of TextBox)(oNieuw, "txtToevoegId").Text)
 
         Dim oOntlening As clsOntlening = clsOntleningDA.GetOntleningById("2")(0)
         Assert.Equal("3 2 Neen", String.Join(" ", oOntlening.AlbumId, oOntlening.OntlenerId, oOntlening.InBezit))
@@ -221,6 +223,29 @@ Public Class OntleningTests
         Assert.Contains("Parklife", sMail)
         Assert.Contains(Date.Today.AddDays(-20).ToShortDateString, sMail)
         Assert.Contains(Date.Today.AddDays(-1).ToShortDateString, sMail)
+    End Sub
+
+    <Fact>
+    Public Sub OntleningWijzigen_GetypteOntlenerEnOntlenerMetTweeOntleningen()
+        Ontleners("Els Peeters")
+        clsOntleningDA.VoegOntleningToe(New clsOntlening("0", "1", "1", #3/1/2026#, #3/15/2026#, "Ja"))
+        clsOntleningDA.VoegOntleningToe(New clsOntlening("0", "2", "1", #4/1/2026#, #4/15/2026#, "Neen"))
+        Dim oWijzigen As Form = Tonen(New frmOntleningWijzigen)
+        Typ(oWijzigen, "cboKiesOntlener", "Peeters")
+        Using oDialogen As New Dialogen
+            Klik(oWijzigen, "btnWijzigOntleningWijzig")
+            Assert.Contains("Kies een ontlening aub", oDialogen.ToString)
+        End Using
+
+        Veld(Of ComboBox)(oWijzigen, "cboKiesOntlener").SelectedIndex = 1
+        Assert.Equal("Parklife|Blue Lines", Rijen(oWijzigen, "lvwVanOntlener"))
+        Veld(Of DateTimePicker)(oWijzigen, "dtpDatumIn").Value = #4/20/2026#
+        Using oDialogen As New Dialogen
+            Klik(oWijzigen, "btnWijzigOntleningWijzig")
+            Assert.Empty(oDialogen.Teksten)
+        End Using
+        Dim oOntlening As clsOntlening = clsOntleningDA.GetOntleningById("2")(0)
+        Assert.Equal("2 1/04/2026 20/04/2026", String.Join(" ", oOntlening.AlbumId, oOntlening.DatumUit.ToShortDateString, oOntlening.DatumIn.ToShortDateString))
     End Sub
 
 End Class
