@@ -11,8 +11,8 @@ Public Class clsOntlening
     ''' The dates are Date values, not text, so they are not trimmed and can never be Nothing. An
     ''' unset Date holds Date.MinValue.
     ''' </summary>
-    Private msDatumIn As Date
-    Private msDatumUit As Date
+    Private mdDatumIn As Date
+    Private mdDatumUit As Date
     Private msInBezit As String
 
 
@@ -45,19 +45,19 @@ Public Class clsOntlening
 
     Public Property DatumUit() As Date
         Get
-            Return msDatumUit
+            Return mdDatumUit
         End Get
         Set(ByVal Value As Date)
-            msDatumUit = Value
+            mdDatumUit = Value
         End Set
     End Property
 
     Public Property DatumIn() As Date
         Get
-            Return msDatumIn
+            Return mdDatumIn
         End Get
         Set(ByVal Value As Date)
-            msDatumIn = Value
+            mdDatumIn = Value
         End Set
     End Property
 
@@ -75,12 +75,12 @@ Public Class clsOntlening
 
 
     '* Constructor
-    Public Sub New(ByVal sOntleningId As String, ByVal sAlbumId As String, ByVal sOntlenerId As String, ByVal sDatumUit As Date, ByVal sDatumIn As Date, ByVal sInBezit As String)
+    Public Sub New(ByVal sOntleningId As String, ByVal sAlbumId As String, ByVal sOntlenerId As String, ByVal dDatumUit As Date, ByVal dDatumIn As Date, ByVal sInBezit As String)
         OntleningId = sOntleningId
         AlbumId = sAlbumId
         OntlenerId = sOntlenerId
-        DatumUit = sDatumUit
-        DatumIn = sDatumIn
+        DatumUit = dDatumUit
+        DatumIn = dDatumIn
         InBezit = sInBezit
     End Sub
 
