@@ -285,7 +285,7 @@ Public Class clsAlbumDA
     ''' Scans every album loaded by GetAlbums. If no AlbumId matches, control falls off the end
     ''' and the function returns Nothing.
     ''' </summary>
-    Public Shared Function GetOntleningByAlbumId2(ByVal sAlbumId As String) As Mediatheek.Data.clsAlbum
+    Public Shared Function GetAlbumByAlbumId(ByVal sAlbumId As String) As Mediatheek.Data.clsAlbum
         'iterator = collection afzonderlijke elementen. $for elke album uitlezen
         For Each oAlbum As Mediatheek.Data.clsAlbum In GetAlbums()
             If oAlbum.AlbumId = sAlbumId Then
@@ -352,11 +352,11 @@ Public Class clsAlbumDA
     Public Shared Function getVolgendAlbumId() As Integer
         Try
             Dim iMaxId As Integer
-            Dim sSQLGetMaxTypeId As String = "SELECT MAX(AlbumId) FROM tblAlbum"
+            Dim sSQLGetMaxAlbumId As String = "SELECT MAX(AlbumId) FROM tblAlbum"
             Try
                 ' Only the conversion of an empty table's NULL is replaced by 0; an error of the
                 ' query reaches the caller.
-                iMaxId = Convert.ToInt32(clsDatabase.ExecuteScalar(sSQLGetMaxTypeId))
+                iMaxId = Convert.ToInt32(clsDatabase.ExecuteScalar(sSQLGetMaxAlbumId))
             Catch ex As InvalidCastException
                 iMaxId = 0
             End Try
@@ -470,9 +470,9 @@ Public Class clsAlbumDA
             oConnection.Open()
             'commandobject aanmaken
             Dim oCommand As OleDbCommand = oConnection.CreateCommand
-            Dim sSQLDeleteOntlenerVAH As String = "DELETE FROM tblAlbum_Ontlener WHERE AlbumID=?"
+            Dim sSQLDeleteOntleningen As String = "DELETE FROM tblAlbum_Ontlener WHERE AlbumID=?"
             Dim pAlbumId As New OleDbParameter("@AlbumID", sAlbumId)
-            oCommand.CommandText = sSQLDeleteOntlenerVAH
+            oCommand.CommandText = sSQLDeleteOntleningen
             oCommand.Parameters.Add(pAlbumId)
             oCommand.ExecuteNonQuery()
             oConnection.Close()

@@ -23,17 +23,17 @@ Public Class clsGemeenteDA
 
             Dim oGemeente As Mediatheek.Data.clsGemeente
             Dim sGemeente As String
-            Dim nPostcode As String
+            Dim sPostcode As String
 
             'resultaten selecteren en vullen
             Dim oRow As DataRow
             For Each oRow In oDT.Rows
                 sGemeente = Convert.ToString(oRow("Gemeente"))
                 ' Postcode is kept as a string; a DBNull value becomes an empty string.
-                nPostcode = Convert.ToString(oRow("Postcode"))
+                sPostcode = Convert.ToString(oRow("Postcode"))
 
                 'object klasse maken
-                oGemeente = New Mediatheek.Data.clsGemeente(sGemeente, nPostcode)
+                oGemeente = New Mediatheek.Data.clsGemeente(sGemeente, sPostcode)
 
                 'vul de arraylist
                 alResultaten.Add(oGemeente)
@@ -64,16 +64,16 @@ Public Class clsGemeenteDA
 
             Dim oGemeente As Mediatheek.Data.clsGemeente
             Dim sGemeente As String
-            Dim nPostcode As String
+            Dim sPostcode As String
 
             'resultaten selecteren en vullen
             Dim oRow As DataRow
             For Each oRow In oDT.Rows
                 sGemeente = Convert.ToString(oRow("Gemeente"))
-                nPostcode = Convert.ToString(oRow("Postcode"))
+                sPostcode = Convert.ToString(oRow("Postcode"))
 
                 'object klasse maken
-                oGemeente = New Mediatheek.Data.clsGemeente(sGemeente, nPostcode)
+                oGemeente = New Mediatheek.Data.clsGemeente(sGemeente, sPostcode)
 
                 'vul de arraylist
                 alResultaten.Add(oGemeente)

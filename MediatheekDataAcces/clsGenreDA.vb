@@ -26,17 +26,17 @@ Public Class clsGenreDA
             Dim alResultaten As ArrayList = New ArrayList
 
             Dim oGenre As Data.clsGenre
-            Dim nGenreID As String
+            Dim sGenreID As String
             Dim sNaam As String
 
             'resultaten selecteren en vullen
             Dim oRow As DataRow
             For Each oRow In oDT.Rows
                 ' The id is read as a string here, while getVolgendGenreId produces an Integer.
-                nGenreID = Convert.ToString(oRow("GenreID"))
+                sGenreID = Convert.ToString(oRow("GenreID"))
                 sNaam = Convert.ToString(oRow("GenreNaam"))
 
-                oGenre = New Data.clsGenre(nGenreID, sNaam)
+                oGenre = New Data.clsGenre(sGenreID, sNaam)
 
                 alResultaten.Add(oGenre)
             Next

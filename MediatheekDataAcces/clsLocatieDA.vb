@@ -210,8 +210,8 @@ Public Class clsLocatieDA
                 sMaxAantal = Convert.ToString(oRow("MaxAantal"))
 
 
-                Dim DirectorLocatie As New clsLocatie(sLocatieId, sLocRek, sLocVak, sLocSchap, sLocSoort, sMaxAantal)
-                Locaties.Add(DirectorLocatie)
+                Dim oLocatie As New clsLocatie(sLocatieId, sLocRek, sLocVak, sLocSchap, sLocSoort, sMaxAantal)
+                Locaties.Add(oLocatie)
             Next
             Return Locaties
 

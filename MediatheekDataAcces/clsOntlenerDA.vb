@@ -249,7 +249,7 @@ Public Class clsOntlenerDA
             Dim pGeboorteDatum As New OleDbParameter("@Geboortedatum", oOntlener.GeboorteDatum)
             Dim pTelefoon As New OleDbParameter("@Telefoon", oOntlener.Telefoon)
             Dim pEmail As New OleDbParameter("@Email", oOntlener.Email)
-            Dim pOntelenerID As New OleDbParameter("@OntelenerID", oOntlener.Id)
+            Dim pOntlenerID As New OleDbParameter("@OntlenerID", oOntlener.Id)
 
             cmd.CommandText = sSQL
             cmd.Parameters.Add(pVoornaam)
@@ -260,7 +260,7 @@ Public Class clsOntlenerDA
             cmd.Parameters.Add(pGeboorteDatum)
             cmd.Parameters.Add(pTelefoon)
             cmd.Parameters.Add(pEmail)
-            cmd.Parameters.Add(pOntelenerID)
+            cmd.Parameters.Add(pOntlenerID)
 
             cmd.ExecuteNonQuery()
             cnn.Close()

@@ -142,11 +142,11 @@ Public Class clsUitvoeringDA
             Dim sSQL As String = "UPDATE tblUitvoering SET GroepID=? WHERE AlbumID=?"
 
             ' Group parameter first, album second, matching the order of the two ? in the SQL.
-            Dim oGEnreIDParameter As OleDbParameter = New OleDbParameter("@GroepID", sGroepID)
+            Dim oGroepIDParameter As OleDbParameter = New OleDbParameter("@GroepID", sGroepID)
             Dim oAlbumIDParameter As OleDbParameter = New OleDbParameter("@AlbumID", sAlbumID)
 
             oOleDbCommand.CommandText = sSQL
-            oOleDbCommand.Parameters.Add(oGEnreIDParameter)
+            oOleDbCommand.Parameters.Add(oGroepIDParameter)
             oOleDbCommand.Parameters.Add(oAlbumIDParameter)
             'voer Sql uit
             oOleDbCommand.ExecuteNonQuery()

@@ -30,7 +30,7 @@ Public Class DataAccesTests
         Assert.Equal("1", CType(clsAlbumDA.GetAlbumByNaam("Blue")(0), clsAlbum).AlbumId)
         Assert.Equal("Blue", CType(clsAlbumDA.GetAlbumsByGenreID("3")(0), clsAlbum).AlbumNaam)
         Assert.Equal("Parklife", CType(clsAlbumDA.GetAlbumsByLocatieID("2")(0), clsAlbum).AlbumNaam)
-        Assert.Equal("Blue", clsAlbumDA.GetOntleningByAlbumId2("1").AlbumNaam)
+        Assert.Equal("Blue", clsAlbumDA.GetAlbumByAlbumId("1").AlbumNaam)
         Assert.Empty(clsAlbumDA.GetAlbumByID("9"))
 
         oGelezen.AlbumNaam = "The Great Escape"
