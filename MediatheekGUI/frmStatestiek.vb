@@ -12,7 +12,7 @@ Public Class frmStatestiek
 
     End Sub
 
-    Dim moExcellApp As excel.Application
+    Dim moExcelApp As excel.Application
 
     Private Sub frmStatestiek_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The culture is en-US while Excel is driven, and the program's own again at the end.
@@ -21,13 +21,13 @@ Public Class frmStatestiek
 
         ' Excel processes that were running already, such as the user's own, are left alone.
         Dim aExcelVooraf() As Process = Process.GetProcessesByName("EXCEL")
-        moExcellApp = New excel.Application
-        moExcellApp.Visible = False
+        moExcelApp = New excel.Application
+        moExcelApp.Visible = False
 
         ' create a new workbook
         Dim oBook As excel.Workbook
         Dim i As Integer
-        oBook = moExcellApp.Workbooks.Add
+        oBook = moExcelApp.Workbooks.Add
 
         ' Delete extra sheets in the workbook
         i = oBook.Worksheets.Count
@@ -49,18 +49,18 @@ Public Class frmStatestiek
             oRange = oRange.Offset(0, 1)
             Rij += 1
         Next
-        Dim Ij As Integer = 1
+        Dim RijAantal As Integer = 1
         ' The list is fetched again, so both calls must return the same rows in the same order to
         ' keep column B beside its municipality.
         For Each oPers As Mediatheek.Data.clsOntlener In Mediatheek.DataAcces.clsOntlenerDA.GetOntlenersPerGemeente
-            oRange = sheet1.Cells(Ij, 2)
+            oRange = sheet1.Cells(RijAantal, 2)
             oRange.Value = oPers.Id
-            Ij += 1
+            RijAantal += 1
         Next
         ' Alerts are off only around SaveAs, so an existing file is overwritten without a prompt.
-        moExcellApp.DisplayAlerts = False
+        moExcelApp.DisplayAlerts = False
         oBook.SaveAs(Application.StartupPath & "\files\OntlenersPerGemeents.xls")
-        moExcellApp.DisplayAlerts = True
+        moExcelApp.DisplayAlerts = True
 
         'Get the last filled cell in column A
         Dim iLastCell As Integer = 1
@@ -101,9 +101,9 @@ Public Class frmStatestiek
 
 
         'Export the chart as picture
-        Dim straatswat As String = "\images\OntlenersPerGemeente.gif"
+        Dim sGrafiekPad As String = "\images\OntlenersPerGemeente.gif"
         ' The chart is exported on every load, so the picture shows the current figures.
-        oBook.ActiveChart.Export(Application.StartupPath & straatswat)  'defaults filter = fitGIF
+        oBook.ActiveChart.Export(Application.StartupPath & sGrafiekPad)  'defaults filter = fitGIF
         ' The workbook is closed unsaved, so the saved file holds the data but not the chart.
         oBook.Close(False)
 
@@ -112,10 +112,10 @@ Public Class frmStatestiek
             Me.picGrafiek.Image = Nothing
         End If
         ' FromFile keeps the file locked while the image is shown.
-        Me.picGrafiek.Image = Image.FromFile(Application.StartupPath & straatswat)
+        Me.picGrafiek.Image = Image.FromFile(Application.StartupPath & sGrafiekPad)
 
-        moExcellApp.Workbooks.Close()
-        moExcellApp.Quit()
+        moExcelApp.Workbooks.Close()
+        moExcelApp.Quit()
 
         ' delete excel proces: the one this load started, if Quit did not end it
         For Each oProces As Process In Process.GetProcessesByName("EXCEL")

@@ -11,7 +11,7 @@ Public Class frmStatestiek2
 
     End Sub
 
-    Dim moExcellApp As excel.Application
+    Dim moExcelApp As excel.Application
     Private Sub frmStatestiek2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The culture is en-US while Excel is driven, and the program's own again at the end.
         Dim oCultuur As System.Globalization.CultureInfo = System.Threading.Thread.CurrentThread.CurrentCulture
@@ -19,13 +19,13 @@ Public Class frmStatestiek2
 
         ' Excel processes that were running already, such as the user's own, are left alone.
         Dim aExcelVooraf() As Process = Process.GetProcessesByName("EXCEL")
-        moExcellApp = New excel.Application
-        moExcellApp.Visible = False
+        moExcelApp = New excel.Application
+        moExcelApp.Visible = False
 
         ' create a new workbook
         Dim oBook As excel.Workbook
         Dim i As Integer
-        oBook = moExcellApp.Workbooks.Add
+        oBook = moExcelApp.Workbooks.Add
 
         ' Delete extra sheets in the workbook
         i = oBook.Worksheets.Count
@@ -41,23 +41,23 @@ Public Class frmStatestiek2
         sheet1 = oBook.Worksheets(1)
         sheet1.Name = "Liedjes per Genre"
         Dim Rij As Integer = 1
-        For Each oAlbum As Mediatheek.Data.clsGenre In Mediatheek.DataAcces.clsAlbumDA.GetAlbumsPerGenre
+        For Each oGenre As Mediatheek.Data.clsGenre In Mediatheek.DataAcces.clsAlbumDA.GetAlbumsPerGenre
             oRange = sheet1.Cells(Rij, 1)
             ' Column A gets the name returned by the lookup on GenreNaam, not GenreNaam itself.
-            oRange.Value = Mediatheek.DataAcces.clsGenreDA.GetGenreByGenreID(oAlbum.GenreNaam).GenreNaam
+            oRange.Value = Mediatheek.DataAcces.clsGenreDA.GetGenreByGenreID(oGenre.GenreNaam).GenreNaam
             Rij += 1
         Next
-        Dim Ij As Integer = 1
+        Dim RijAantal As Integer = 1
         ' The list is fetched again, so both calls must return the same rows in the same order to
         ' keep column B beside its genre.
-        For Each oAlbum As Mediatheek.Data.clsGenre In Mediatheek.DataAcces.clsAlbumDA.GetAlbumsPerGenre
-            oRange = sheet1.Cells(Ij, 2)
-            oRange.Value = oAlbum.GenreID
-            Ij += 1
+        For Each oGenre As Mediatheek.Data.clsGenre In Mediatheek.DataAcces.clsAlbumDA.GetAlbumsPerGenre
+            oRange = sheet1.Cells(RijAantal, 2)
+            oRange.Value = oGenre.GenreID
+            RijAantal += 1
         Next
-        moExcellApp.DisplayAlerts = False
+        moExcelApp.DisplayAlerts = False
         oBook.SaveAs(Application.StartupPath & "\files\LiedjesPerGenre.xls")
-        moExcellApp.DisplayAlerts = True
+        moExcelApp.DisplayAlerts = True
 
         'Get the last filled cell in column A
         Dim iLastCell As Integer = 1
@@ -101,9 +101,9 @@ Public Class frmStatestiek2
 
 
         'Export the chart as picture
-        Dim straatswat As String = "\images\LiedjesPerGenre.gif"
+        Dim sGrafiekPad As String = "\images\LiedjesPerGenre.gif"
         ' The chart is exported on every load, so the picture shows the current figures.
-        oBook.ActiveChart.Export(Application.StartupPath & straatswat)  'defaults filter = fitGIF
+        oBook.ActiveChart.Export(Application.StartupPath & sGrafiekPad)  'defaults filter = fitGIF
         oBook.Close(False)
 
         If Not Me.picGrafiek.Image Is Nothing Then
@@ -111,9 +111,9 @@ Public Class frmStatestiek2
             Me.picGrafiek.Image.Dispose()
             Me.picGrafiek.Image = Nothing
         End If
-        Me.picGrafiek.Image = Image.FromFile(Application.StartupPath & straatswat)
+        Me.picGrafiek.Image = Image.FromFile(Application.StartupPath & sGrafiekPad)
 
-        moExcellApp.Quit()
+        moExcelApp.Quit()
 
         ' delete excel proces: the one this load started, if Quit did not end it
         For Each oProces As Process In Process.GetProcessesByName("EXCEL")
