@@ -10,7 +10,7 @@ Partial Public Class frmOntlenerBeheer
 
     End Sub
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmOntlenerBeheer_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         listviewopvullen()
     End Sub
     Private Sub listviewopvullen()

@@ -75,20 +75,20 @@ Public Class frmOntlenerToevoegen
         End If
 
         'controle op lengte nieuwe invoerwaarden
-        Dim sTest1 As String = txtNieuweOntVoorNaam.Text.Trim
-        Dim sTest2 As String = txtNieuweOntAchterNaam.Text.Trim
-        Dim sTest3 As String = txtNieuweOntStraat.Text.Trim
-        Dim sTest4 As String = txtNieuweOntNr.Text.Trim
-        Dim sTest5 As String = txtNieuweOntGeboorteDag.Text.Trim
-        Dim sTest6 As String = txtNieuweOntGeboorteMaand.Text.Trim
-        Dim sTest7 As String = txtNieuweOntGeboorteJaar.Text.Trim
-        Dim sTest8 As String = txtNieuweOntTelefoon.Text.Trim
-        Dim sTest9 As String = txtNieuweOntEmail.Text.Trim
+        Dim sVoorNaam As String = txtNieuweOntVoorNaam.Text.Trim
+        Dim sAchterNaam As String = txtNieuweOntAchterNaam.Text.Trim
+        Dim sStraat As String = txtNieuweOntStraat.Text.Trim
+        Dim sNummer As String = txtNieuweOntNr.Text.Trim
+        Dim sGeboorteDag As String = txtNieuweOntGeboorteDag.Text.Trim
+        Dim sGeboorteMaand As String = txtNieuweOntGeboorteMaand.Text.Trim
+        Dim sGeboorteJaar As String = txtNieuweOntGeboorteJaar.Text.Trim
+        Dim sTelefoon As String = txtNieuweOntTelefoon.Text.Trim
+        Dim sEmail As String = txtNieuweOntEmail.Text.Trim
 
         'Controle op ingavelengte
-        If (checkMaxChar(sTest1, 30) And checkMaxChar(sTest2, 30) And checkMaxChar(sTest3, 30) And _
-        checkMaxChar(sTest4, 4) And checkMaxChar(sTest5, 2) And checkMaxChar(sTest6, 2) And _
-        checkMaxChar(sTest7, 4) And checkMaxChar(sTest8, 10) And checkMaxChar(sTest9, 30)) = True Then
+        If (checkMaxChar(sVoorNaam, 30) And checkMaxChar(sAchterNaam, 30) And checkMaxChar(sStraat, 30) And _
+        checkMaxChar(sNummer, 4) And checkMaxChar(sGeboorteDag, 2) And checkMaxChar(sGeboorteMaand, 2) And _
+        checkMaxChar(sGeboorteJaar, 4) And checkMaxChar(sTelefoon, 10) And checkMaxChar(sEmail, 30)) = True Then
 
             controlegegevensuitvoeren()
 
@@ -152,7 +152,7 @@ Public Class frmOntlenerToevoegen
     ' **************************
     Private Sub controlebestaand()
         'voeg de gegevens toe aan een ontlener-object
-        Dim messy As Boolean = False
+        Dim bBestaat As Boolean = False
         Dim ontleners As ArrayList = clsOntlenerDA.GetOntleners()
 
         ' Variabelen opstellen met ingevulde gegevens
@@ -186,12 +186,12 @@ Public Class frmOntlenerToevoegen
                 ' Each matching borrower shows its own message. The boxes are cleared and a new id
                 ' is proposed, but the municipality choice stays.
                 txtboxledigen()
-                messy = True
+                bBestaat = True
             End If
         Next
 
         'Bestaat niet dan voeg toe, anders krijg je 2 gelijke ontleners
-        If messy = False Then
+        If bBestaat = False Then
             voeruitopdatabase()
         End If
     End Sub

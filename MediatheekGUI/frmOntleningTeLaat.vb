@@ -19,10 +19,10 @@ Public Class frmOntleningTeLaat
 
     Private Sub listviewontleningenopvullen()
         Dim oOntleningen As ArrayList
-        Dim oAlbumenUit As ArrayList
+        Dim oOntleners As ArrayList
         Dim oOntlener As clsOntlener
-        Dim oAlbumUit As clsAlbum
-        Dim oAlbumIn As ArrayList
+        Dim oAlbum As clsAlbum
+        Dim oAlbums As ArrayList
         Dim oLvwItem As ListViewItem
         Dim oOntlening As clsOntlening
         Dim sAlbumID As String
@@ -37,13 +37,13 @@ Public Class frmOntleningTeLaat
             oLvwItem = New ListViewItem
 
             ' If either lookup returns nothing, no row is built for this loan.
-            oAlbumenUit = clsOntlenerDA.GetOntlenersById(sOntlenerID)
-            oAlbumIn = clsAlbumDA.GetAlbumByID(sAlbumID)
-            For Each oOntlener In oAlbumenUit
-                For Each oAlbumUit In oAlbumIn
+            oOntleners = clsOntlenerDA.GetOntlenersById(sOntlenerID)
+            oAlbums = clsAlbumDA.GetAlbumByID(sAlbumID)
+            For Each oOntlener In oOntleners
+                For Each oAlbum In oAlbums
                     oLvwItem.Text = oOntlener.AchterNaam
                     oLvwItem.SubItems.Add(oOntlener.VoorNaam)
-                    oLvwItem.SubItems.Add(oAlbumUit.AlbumNaam)
+                    oLvwItem.SubItems.Add(oAlbum.AlbumNaam)
                     oLvwItem.SubItems.Add(oOntlening.DatumUit)
                     oLvwItem.SubItems.Add(oOntlening.DatumIn)
                     ' A loan counts as overdue only when its return date is strictly before today,

@@ -53,31 +53,31 @@ Public Class frmOntleningToevoegen
             End If
         Next objOntlening
         ' Alle albums ophalen
-        Dim booa As Integer ' Dit is een controle om te zien of het album toe te voegen is.
+        Dim intontleend As Integer ' Dit is een controle om te zien of het album toe te voegen is.
         lstAlbums = New ArrayList
         lstAlbums = clsAlbumDA.GetAlbums()
         Dim objAlbums As Data.clsAlbum
         Dim int As Integer
         Dim intnummer As Integer
         Dim lvwItem As ListViewItem
-        booa = 0
+        intontleend = 0
         For Each objAlbums In lstAlbums
             ' De volgende lus vergelijkt alle beschikbare albums met ontleende albums en enkel de beschikbare worden gegeven .
             For int = 0 To lstAlbumids.Count - 1
                 intnummer = lstAlbumids(int)
                 If CDbl(objAlbums.AlbumId) = intnummer Then
-                    booa = 1
+                    intontleend = 1
                 End If
             Next int
             ' An album is listed only if its id matched none of the lent ids.
-            If booa = 0 Then
+            If intontleend = 0 Then
                 lvwItem = New ListViewItem
                 lvwItem.Text = objAlbums.AlbumNaam
                 lvwItem.Tag = objAlbums
                 lvwBeschikbaar.Items.Add(lvwItem)
             End If
             ' Reset for every album, or one match would hide all albums after it.
-            booa = 0
+            intontleend = 0
         Next objAlbums
     End Sub
 
@@ -171,7 +171,7 @@ Public Class frmOntleningToevoegen
         Dim strNaam As String
         Dim intAlbumId As Integer
         Dim objOntleningToevoegen As Data.clsOntlening
-        Dim intrichting As Integer
+        Dim intbestaat As Integer
         Dim objCtrlOntlening As Data.clsOntlening
         objOntlener = cboKiesOntlener.SelectedItem
         intGekozenId = CInt(objOntlener.Id)
@@ -206,10 +206,10 @@ Public Class frmOntleningToevoegen
 
             ' Used only for the duplicate check. Its empty InBezit plays no part in the
             ' comparison.
-            objOntleningToevoegen = New Data.clsOntlening(txtToevoegId.Text, Convert.ToString(intAlbumId), Convert.ToString(intOntlenerid), Convert.ToDateTime(dtpTijd.Text), Convert.ToDateTime(Date.Today), "")
+            objOntleningToevoegen = New Data.clsOntlening(txtToevoegId.Text, Convert.ToString(intAlbumId), Convert.ToString(intOntlenerid), Convert.ToDateTime(dtpTijd.Text), Date.Today, "")
 
             lstOntleningen = clsOntleningDA.GetOntleningen()
-            intrichting = 0
+            intbestaat = 0
             For Each objCtrlOntlening In lstOntleningen
                 ' A duplicate is the same borrower, album and DatumUit, whatever InBezit holds. A
                 ' returned loan with these values still blocks.
@@ -218,13 +218,13 @@ Public Class frmOntleningToevoegen
                     allesledigen()
                     ' The album leaves the right list, and is listed as available again.
                     beschikbarealbumsopvullen()
-                    intrichting = 1
+                    intbestaat = 1
                 End If
             Next objCtrlOntlening
             ' In geval dat deze ontlening niet bestaat kan hij toegevoegd worden.
-            If intrichting = 0 Then
+            If intbestaat = 0 Then
                 Try
-                    Dim objOntleningGedaan As New Data.clsOntlening(txtToevoegId.Text, Convert.ToString(intAlbumId), Convert.ToString(intOntlenerid), Convert.ToDateTime(dtpTijd.Text), Convert.ToDateTime(Date.Today), "Neen")
+                    Dim objOntleningGedaan As New Data.clsOntlening(txtToevoegId.Text, Convert.ToString(intAlbumId), Convert.ToString(intOntlenerid), Convert.ToDateTime(dtpTijd.Text), Date.Today, "Neen")
                     clsOntleningDA.VoegOntleningToe(objOntleningGedaan)
                     ' controle op alles te lege doen.
                     allesledigen()

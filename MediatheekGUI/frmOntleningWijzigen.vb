@@ -17,13 +17,13 @@ Public Class frmOntleningWijzigen
 
         Dim listontlenen As ArrayList = clsOntleningDA.GetOntleningen
 
-        'door alle ontleningen lopen en telkens de ontleningsid bekijk: die termijn is dan de ontleningsid
+        'door alle ontleningen lopen en telkens de ontlenerid bekijk: die termijn is dan de ontlenerid
         'en voor die termijn worde onttlenersid opgevraagd: die toevoegen aan de combobox
 
         For Each onl As clsOntlening In listontlenen
-            Dim ontleningsid As Integer
-            ontleningsid = CInt(onl.OntlenerId)
-            Dim listontlener As ArrayList = clsOntlenerDA.GetOntlenersById(CStr(ontleningsid))
+            Dim ontlenerid As Integer
+            ontlenerid = CInt(onl.OntlenerId)
+            Dim listontlener As ArrayList = clsOntlenerDA.GetOntlenersById(CStr(ontlenerid))
             For Each onr As clsOntlener In listontlener
                 cboKiesOntlener.Items.Add(onr)
             Next
@@ -47,22 +47,22 @@ Public Class frmOntleningWijzigen
                 listtelkensalbums.Add(albumid)
             End If
         Next
-        Dim arraysorted As Integer
+        Dim ontleendalbumid As Integer
 
         Dim listitem As ListViewItem
         Dim listalbums As New ArrayList
         listalbums = clsAlbumDA.GetAlbums
-        Dim aantalinbezit As Integer = 0
+        Dim albumontleend As Integer = 0
 
         ' An album is listed as available only when no open loan refers to its id.
         For Each album As clsAlbum In listalbums
             For b As Integer = 0 To listtelkensalbums.Count - 1
-                arraysorted = CInt(listtelkensalbums(b))
-                If CDbl(album.AlbumId) = arraysorted Then
-                    aantalinbezit = 1
+                ontleendalbumid = CInt(listtelkensalbums(b))
+                If CDbl(album.AlbumId) = ontleendalbumid Then
+                    albumontleend = 1
                 End If
             Next
-            If aantalinbezit = 0 Then
+            If albumontleend = 0 Then
                 listitem = New ListViewItem
                 listitem.Text = album.AlbumNaam
                 listitem.Tag = album
@@ -70,7 +70,7 @@ Public Class frmOntleningWijzigen
             End If
             ' Reset for every album, otherwise every album after the first borrowed one would also
             ' be hidden.
-            aantalinbezit = 0
+            albumontleend = 0
         Next
     End Sub
 

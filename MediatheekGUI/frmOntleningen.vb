@@ -40,10 +40,10 @@ Partial Public Class frmOntleningen
             For Each ontlener As clsOntlener In al_ontleners
                 ' A loan is listed only when both the borrower and the album lookups return at
                 ' least one record; otherwise it is silently left out.
-                For Each clsAlbum As clsAlbum In al_album
+                For Each album As clsAlbum In al_album
                     lvi_ontleningen.Text = ontlener.AchterNaam
                     lvi_ontleningen.SubItems.Add(ontlener.VoorNaam)
-                    lvi_ontleningen.SubItems.Add(clsAlbum.AlbumNaam)
+                    lvi_ontleningen.SubItems.Add(album.AlbumNaam)
                     ' The dates are shown in the current culture's format.
                     lvi_ontleningen.SubItems.Add(CType(ontlening.DatumUit, String))
                     lvi_ontleningen.SubItems.Add(CType(ontlening.DatumIn, String))
@@ -61,17 +61,17 @@ Partial Public Class frmOntleningen
 
 
     Private Sub btnNieuweOntlening_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNieuweOntlening.Click
-        Dim frmOnltingtoevoegne_ As New frmOntleningToevoegen
+        Dim frmOntleningToevoegen_ As New frmOntleningToevoegen
         ' The list reloads whenever the add form raises OntleningToegevoegd.
-        AddHandler frmOnltingtoevoegne_.OntleningToegevoegd, AddressOf listviewontleningenopvullen
-        frmOnltingtoevoegne_.Show()
+        AddHandler frmOntleningToevoegen_.OntleningToegevoegd, AddressOf listviewontleningenopvullen
+        frmOntleningToevoegen_.Show()
 
 
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Dim frmOntletningTeLaat_ As New frmOntleningTeLaat
-        frmOntletningTeLaat_.Show()
+        Dim frmOntleningTeLaat_ As New frmOntleningTeLaat
+        frmOntleningTeLaat_.Show()
 
 
     End Sub
@@ -110,9 +110,9 @@ Partial Public Class frmOntleningen
     End Sub
 
     Private Sub btnWijzigOntlening_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnWijzigOntlening.Click
-        Dim frmOnltingWijzigen_ As New frmOntleningWijzigen
-        AddHandler frmOnltingWijzigen_.OntleningGewijzigd, AddressOf listviewontleningenopvullen
-        frmOnltingWijzigen_.Show()
+        Dim frmOntleningWijzigen_ As New frmOntleningWijzigen
+        AddHandler frmOntleningWijzigen_.OntleningGewijzigd, AddressOf listviewontleningenopvullen
+        frmOntleningWijzigen_.Show()
 
     End Sub
 End Class
