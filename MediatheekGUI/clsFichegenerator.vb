@@ -103,8 +103,8 @@ Public Class clsFichegenerator
         Dim oSelection As Selection
 
         oSelection = oWord.Selection
-        Dim Ontl As clsOntlener
-        Dim Ontleni As clsOntlening
+        Dim oOntlener As clsOntlener
+        Dim oOntlening As clsOntlening
 
         oSelection.GoTo(What:=WdGoToItem.wdGoToBookmark _
             , Name:="Albumnaam" & CStr(iId))
@@ -158,17 +158,17 @@ Public Class clsFichegenerator
 
                 Else
 
-                    For Each Ontleni In clsOntleningDA.GetOntleningByAlbumId(oAlbum.AlbumId)
+                    For Each oOntlening In clsOntleningDA.GetOntleningByAlbumId(oAlbum.AlbumId)
                         oSelection.TypeParagraph()
                         oSelection.TypeParagraph()
                         ' Item(0) throws on an empty result. That exception reaches the Try in
                         ' AlbumRapport and is shown as a message box.
-                        Ontl = clsOntlenerDA.GetOntlenersById(Ontleni.OntlenerId).Item(0)
-                        oSelection.TypeText("Ontlener: " & Ontl.VoorNaam & " " & Ontl.AchterNaam & " ID:" & Ontl.Id)
+                        oOntlener = clsOntlenerDA.GetOntlenersById(oOntlening.OntlenerId).Item(0)
+                        oSelection.TypeText("Ontlener: " & oOntlener.VoorNaam & " " & oOntlener.AchterNaam & " ID:" & oOntlener.Id)
                         oSelection.TypeParagraph()
-                        oSelection.TypeText("Datum ontlening:" & Ontleni.DatumUit)
+                        oSelection.TypeText("Datum ontlening:" & oOntlening.DatumUit)
                         oSelection.TypeParagraph()
-                        oSelection.TypeText("Datum teruggave:" & Ontleni.DatumIn)
+                        oSelection.TypeText("Datum teruggave:" & oOntlening.DatumIn)
                     Next
                 End If
 
@@ -279,7 +279,6 @@ Public Class clsFichegenerator
 
             Dim oDoc As Document
             Dim oWord As Application = New Application
-            Dim fi As New clsFichegenerator
             oWord.Visible = True
             oDoc = oWord.Documents.Add(System.Windows.Forms.Application.StartupPath & "\albumwordtemplate.dot")
             sfd.FileName = oAlbum.AlbumNaam & oAlbum.ProductieJaar & ".doc"
@@ -327,7 +326,6 @@ Public Class clsFichegenerator
             Dim iTotAantal As Integer = arlAlbums.Count
             Dim oDoc As Document
             Dim oWord As Application = New Application
-            Dim fi As New clsFichegenerator
             oWord.Visible = True
             oDoc = oWord.Documents.Add(System.Windows.Forms.Application.StartupPath & "\albumwordtemplate.dot")
             ' The list report always uses the base name "albumlijst.doc", with the same option
@@ -368,7 +366,6 @@ Public Class clsFichegenerator
     Public Shared Sub LocatieRapport(ByVal oLocatie As clsLocatie, ByVal bAlbumsPerLocatie As Boolean)
         Dim oDoc As Document
         Dim oWord As Application = New Application
-        Dim fi As New clsFichegenerator
         oWord.Visible = True
         oDoc = oWord.Documents.Add(System.Windows.Forms.Application.StartupPath & "\locatiewordtemplate.dot")
         LocatieInfoGenereren(oDoc, oLocatie, oWord, bAlbumsPerLocatie)
@@ -392,7 +389,6 @@ Public Class clsFichegenerator
         Dim iTotAantal As Integer = arlLocaties.Count
         Dim oDoc As Document
         Dim oWord As Application = New Application
-        Dim fi As New clsFichegenerator
         oWord.Visible = True
         oDoc = oWord.Documents.Add(System.Windows.Forms.Application.StartupPath & "\locatiewordtemplate.dot")
         For Each oLocatie As clsLocatie In arlLocaties

@@ -77,7 +77,7 @@ Public Class frmAlbumOpzoeken
         If lvwResultaten.SelectedItems.Count > 0 Then
             ' Sub-item 3 is the ID column set up in CreateAlbumListview; only the first album
             ' returned for that ID is used.
-            mHuidigAlbum = CType(clsAlbumDA.GetAlbumByID(CType(lvwResultaten.SelectedItems.Item(0).SubItems.Item(3).Text, String))(0), clsAlbum)
+            mHuidigAlbum = CType(clsAlbumDA.GetAlbumByID(lvwResultaten.SelectedItems.Item(0).SubItems.Item(3).Text)(0), clsAlbum)
             AlbumDetailsOpvullen(mHuidigAlbum)
         End If
     End Sub
@@ -116,15 +116,15 @@ Public Class frmAlbumOpzoeken
     'When the user wants to edit/change something we open the related edit form
     Private Sub btnAlbumWijzigen_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAlbumWijzigen.Click
         ' Edits whichever album is current, either the one passed in or the last one selected.
-        Dim fmrAlbumWijzigen As New frmAlbumWijzigen(mHuidigAlbum.AlbumId)
-        fmrAlbumWijzigen.Show()
+        Dim frmAlbumWijzigen As New frmAlbumWijzigen(mHuidigAlbum.AlbumId)
+        frmAlbumWijzigen.Show()
     End Sub
     Private Sub btnAlbumVerwijderen_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAlbumVerwijderen.Click
         'Handles the deletion of an album
-        Dim btnConfirm As MsgBoxResult = MsgBox("Bent U zeker dat U " & mHuidigAlbum.AlbumNaam & " " & mHuidigAlbum.ProductieJaar & " wil verwijderen?", MsgBoxStyle.YesNo, "Confirmatie album verwijderen")
-        If btnConfirm = MsgBoxResult.Yes Then
+        Dim antwoord As MsgBoxResult = MsgBox("Bent U zeker dat U " & mHuidigAlbum.AlbumNaam & " " & mHuidigAlbum.ProductieJaar & " wil verwijderen?", MsgBoxStyle.YesNo, "Confirmatie album verwijderen")
+        If antwoord = MsgBoxResult.Yes Then
             verwijderAlbum(mHuidigAlbum.AlbumId)
-        ElseIf btnConfirm = MsgBoxResult.No Then
+        ElseIf antwoord = MsgBoxResult.No Then
         End If
         ' Raised whether or not the user confirmed the delete.
         RaiseEvent ZoekOpAlbum()
@@ -255,10 +255,10 @@ Public Class frmAlbumOpzoeken
         lvwResultaten.Columns.Add(ch5)
     End Sub
 
-    Private Function gekozenZoekFunctie(ByVal iI As Integer) As ArrayList
+    Private Function gekozenZoekFunctie(ByVal iZoekWijze As Integer) As ArrayList
         'Depending on the combobox choice we'll search by album name, location or genre
         Dim arlAlbums As ArrayList
-        Select Case iI
+        Select Case iZoekWijze
             Case 0
                 arlAlbums = AlbumsZoekenOpString(txtZoekString.Text.ToLower)
                 gpbResultaten.Text = "Albums gevonden met " & txtZoekString.Text

@@ -71,7 +71,6 @@ Public Class frmAlbumToevoegen
         ' selected group's member count.
         Dim oGroep As clsGroep = CType(cboGroepNaam.SelectedItem, clsGroep)
         txtAantalLeden.Text = oGroep.AantalLeden
-        Dim iTemp = cboGroepNaam.SelectedIndex + 1
 
     End Sub
 
@@ -166,7 +165,7 @@ Public Class frmAlbumToevoegen
     Private Sub groepUitvoerenOpDatabase()
         Try
             If chbNieuweGroep.Checked Then 'voeg nieuwgroep in database en instantieer een object als uitvoering
-                Dim ondeGroepen As ArrayList = clsGroepDA.GetGroepen()
+                Dim alGroepen As ArrayList = clsGroepDA.GetGroepen()
                 Dim groepID As String
                 Dim groepNaam As String
                 groepID = clsGroepDA.getVolgendGroepId()
@@ -184,7 +183,7 @@ Public Class frmAlbumToevoegen
         Catch ex As Exception
             ' Errors are shown and passed on, so voerUitOpDatabase stores no album and songs
             ' without their group.
-            MsgBox(ex.ToString, 0, "Er tradt een fout op bij het toevoegen van de artiestgegevens in de database")
+            MsgBox(ex.ToString, MsgBoxStyle.OkOnly, "Er tradt een fout op bij het toevoegen van de artiestgegevens in de database")
             Throw
         End Try
     End Sub
@@ -257,14 +256,14 @@ Public Class frmAlbumToevoegen
             Try
                 clsLiedDA.VoegLiedToe(oLied)
             Catch ex As Exception
-                MsgBox(ex.ToString, 0, "Er tradt een fout op bij het toevoegen van de liedjes in de database " & s.Text & " " & s.SubItems.Item(1).Text & " .")
+                MsgBox(ex.ToString, MsgBoxStyle.OkOnly, "Er tradt een fout op bij het toevoegen van de liedjes in de database " & s.Text & " " & s.SubItems.Item(1).Text & " .")
                 Continue For
             End Try
             'hier moeten ook de uitvoeringen aan de database toegevoegd worden(waarin de liedjes worden toe gekoppeld aan de artiestgroep)
             Try
                 voegUitvoeringToe(oLied)
             Catch ex As Exception
-                MsgBox(ex.ToString, 0, "Er tradt een fout op bij het toevoegen van de uitvoeringen in de database")
+                MsgBox(ex.ToString, MsgBoxStyle.OkOnly, "Er tradt een fout op bij het toevoegen van de uitvoeringen in de database")
             End Try
 
         Next
@@ -297,7 +296,7 @@ Public Class frmAlbumToevoegen
             Dim oUitvoering As New clsUitvoering(uitvoeringID, groepID, liedID, genreID, albumID)
             clsUitvoeringDA.VoegUitvoeringToe(oUitvoering)
         Catch ex As Exception
-            MsgBox(ex.ToString, 0, "Er tradt een fout op bij het toevoegen van de uitvoeringen in de database")
+            MsgBox(ex.ToString, MsgBoxStyle.OkOnly, "Er tradt een fout op bij het toevoegen van de uitvoeringen in de database")
         End Try
     End Sub
 
@@ -351,7 +350,7 @@ Public Class frmAlbumToevoegen
            Or txtNieuwAlbumProductieHuis.Text.Length = 0 _
            Or txtNieuwAlbumNaam.Text.Length = 0 Then
 
-            MsgBox("Gelieve alle velden in te vullen.", 0, "Gegevens onvolledig")
+            MsgBox("Gelieve alle velden in te vullen.", MsgBoxStyle.OkOnly, "Gegevens onvolledig")
             Return False
         Else
             Return True
@@ -362,7 +361,7 @@ Public Class frmAlbumToevoegen
 
         If sString.Length > iMax Then
             MsgBox(sString & " is geen geldige ingave." & vbCrLf & vbCrLf & _
-                   "Gelieve niet meer dan " & iMax & " karakters in te vullen.", 0, "Ongeldige invoergegevens.")
+                   "Gelieve niet meer dan " & iMax & " karakters in te vullen.", MsgBoxStyle.OkOnly, "Ongeldige invoergegevens.")
             Return False
         End If
         Return True
@@ -416,7 +415,7 @@ Public Class frmAlbumToevoegen
             ' matching album.
             If oAlbum.AlbumNaam.ToLower = sAlbumNaam.ToLower Then
                 isValide = False
-                MsgBox("Kies een andere albumnaam", 0, "Albumnaam reeds in database")
+                MsgBox("Kies een andere albumnaam", MsgBoxStyle.OkOnly, "Albumnaam reeds in database")
             End If
         Next
         ' The error text is always filled in, even when the name is valid. Callers only use it
@@ -429,7 +428,7 @@ Public Class frmAlbumToevoegen
 
         Dim errorMsg As String
         Dim isValide As Boolean = valideerAlbumNaam(txtNieuwAlbumNaam.Text, errorMsg)
-        If isValide = 0 Then
+        If isValide = False Then
             ' Cancelling keeps focus in the text box until the name is accepted.
             e.Cancel = True
             txtNieuwAlbumNaam.Select(0, txtNieuwAlbumNaam.Text.Length)
@@ -467,7 +466,7 @@ Public Class frmAlbumToevoegen
 
         Dim errorMsg As String
         Dim isValide As Boolean = valideerProductieJaar(txtNieuwAlbumProductieJaar.Text, errorMsg)
-        If isValide = 0 Then
+        If isValide = False Then
             e.Cancel = True
             txtNieuwAlbumProductieJaar.Select(0, txtNieuwAlbumProductieJaar.Text.Length)
             ErrorProvider1.SetError(txtNieuwAlbumProductieJaar, errorMsg)
@@ -490,10 +489,10 @@ Public Class frmAlbumToevoegen
             errorMessage = "Duur lied moet ingevuld worden"
             Return False
 
-        ElseIf checkMaxChar(txtDuurLied.Text, 30) = 0 Then
+        ElseIf checkMaxChar(txtDuurLied.Text, 30) = False Then
             errorMessage = "Naam lied mag niet meer dan 30 karakters bevatten."
             Return False
-        ElseIf checkMaxChar(txtDuurLied.Text, 8) = 0 Then
+        ElseIf checkMaxChar(txtDuurLied.Text, 8) = False Then
             Return False
         Else
             Dim dotPos As Integer = 0
@@ -514,7 +513,7 @@ Public Class frmAlbumToevoegen
 
         Dim errorMsg As String
         Dim isValide As Boolean = valideerLied(txtDuurLied.Text, errorMsg)
-        If isValide = 0 Then
+        If isValide = False Then
             e.Cancel = True
             txtDuurLied.Select(0, txtDuurLied.Text.Length)
             ErrorProvider1.SetError(txtDuurLied, errorMsg)
@@ -541,7 +540,7 @@ Public Class frmAlbumToevoegen
         ' 10 albums stored, 10 < 11 rejects it; with 9 stored, 10 < 10 is false and the album
         ' is accepted.
         If oLocatie.MaxAantal < (clsAlbumDA.GetAlbumsByLocatieID(oLocatie.Id).Count + 1) Then
-            MsgBox(("Aantal: " & clsAlbumDA.GetAlbumsByLocatieID(oLocatie.Id).Count & "    Maximum: " & oLocatie.MaxAantal), 1, "Het maximum aantal albums op die locatie is reeds bereikt, gelieve een andere locatie te kiezen")
+            MsgBox(("Aantal: " & clsAlbumDA.GetAlbumsByLocatieID(oLocatie.Id).Count & "    Maximum: " & oLocatie.MaxAantal), MsgBoxStyle.OkCancel, "Het maximum aantal albums op die locatie is reeds bereikt, gelieve een andere locatie te kiezen")
             Return False
         Else
             Return True
@@ -566,8 +565,8 @@ Public Class frmAlbumToevoegen
 
     Private Sub BindGroepenCombobox()
 
-        Dim groepenooLijst As ArrayList = clsGroepDA.GetGroepen()
-        cboGroepNaam.DataSource = groepenooLijst
+        Dim alGroepen As ArrayList = clsGroepDA.GetGroepen()
+        cboGroepNaam.DataSource = alGroepen
 
     End Sub
 
@@ -596,7 +595,7 @@ Public Class frmAlbumToevoegen
             liedjes_uitvoeringenUitvoerenOpDatabase() 'de liedjes moeten geinsert worden vooraleer de uitvoeringen kunnen geinsert worden omwille van de primary key referentie
 
         Catch ex As Exception
-            MsgBox(ex.ToString, 0, "Fout bij uitvoeren data op database.")
+            MsgBox(ex.ToString, MsgBoxStyle.OkOnly, "Fout bij uitvoeren data op database.")
         End Try
     End Sub
 

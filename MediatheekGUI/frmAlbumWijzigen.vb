@@ -22,7 +22,7 @@ Public Class frmAlbumWijzigen
 
     End Sub
 
-#Region "Private moegvariabelen"
+#Region "Private variabelen"
     Private mGegevenAlbum As clsAlbum
     ''' <summary>
     ''' Becomes True after a save. While it is False, closing asks whether to save.
@@ -212,7 +212,7 @@ Public Class frmAlbumWijzigen
         Dim LiedId As String
 
         'Neemt de waarde op de juist Plaats in arraylist
-        Dim sNewString As String
+        Dim sNewLiedNaam As String
         Dim lvwItem As ListViewItem
 
 
@@ -222,14 +222,14 @@ Public Class frmAlbumWijzigen
         Dim oUitvoering As clsUitvoering
 
 
-        sNewString = New [String](Me.cboLiedNaam.Text)
-        sNewStringLiedDuur = New [String](Me.txtDuurLied.Text)
+        sNewLiedNaam = Me.cboLiedNaam.Text
+        sNewStringLiedDuur = Me.txtDuurLied.Text
         ' The new ID fills the row's ID column, which later edits and deletes read.
-        sNewLiedId = New [String](clsLiedDA.getVolgendLiedId().ToString())
-        oLied = New clsLied(sNewStringLiedDuur, sNewString, sNewLiedId)
+        sNewLiedId = clsLiedDA.getVolgendLiedId().ToString()
+        oLied = New clsLied(sNewStringLiedDuur, sNewLiedNaam, sNewLiedId)
         ' The properties are set after construction, so the stored values do not depend on the
         ' constructor's parameter order.
-        oLied.LiedNaam = sNewString
+        oLied.LiedNaam = sNewLiedNaam
         oLied.LiedDuur = sNewStringLiedDuur
         oLied.LiedID = sNewLiedId
 
@@ -247,7 +247,7 @@ Public Class frmAlbumWijzigen
     Private Sub WijzigLied()
         If Me.lvwLiedjes.SelectedItems.Count <> 0 Then
             Dim lvwItem, lvwSelectedItem As ListViewItem
-            Dim sNewString As String
+            Dim sNewLiedNaam As String
             Dim oLied As clsLied
 
             lvwItem = New ListViewItem
@@ -269,10 +269,10 @@ Public Class frmAlbumWijzigen
             ' Only uitvoeringen belonging to this album are deleted. The song record stays, and
             ' other albums may still use it.
             Dim liUitvoeringen As ArrayList = clsUitvoeringDA.GetUitvoeringenByLiedID(Me.lvwLiedjes.SelectedItems(0).SubItems(2).Text)
-            Dim oUitvoeringID As clsUitvoering
-            For Each oUitvoeringID In liUitvoeringen
-                If oUitvoeringID.AlbumID = Me.mGegevenAlbum.AlbumId Then
-                    clsUitvoeringDA.VerwijderUitvoeringenByID(oUitvoeringID.UitvoeringID)
+            Dim oUitvoering As clsUitvoering
+            For Each oUitvoering In liUitvoeringen
+                If oUitvoering.AlbumID = Me.mGegevenAlbum.AlbumId Then
+                    clsUitvoeringDA.VerwijderUitvoeringenByID(oUitvoering.UitvoeringID)
                 End If
 
             Next
@@ -418,8 +418,7 @@ Public Class frmAlbumWijzigen
             Dim iAntwoord As DialogResult
             Dim sMessage As String = "Je moet eerst minstens 1 liedje toevoegen aan het album."
             Dim sTitel As String = "Albumgegevens onvolledig."
-            ' 0 is MessageBoxButtons.OK, so only OK can come back.
-            iAntwoord = MessageBox.Show(Me, sMessage, sTitel, 0)
+            iAntwoord = MessageBox.Show(Me, sMessage, sTitel, MessageBoxButtons.OK)
             Select Case iAntwoord
                 Case DialogResult.OK
                     e.Cancel = True

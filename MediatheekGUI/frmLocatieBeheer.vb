@@ -11,7 +11,7 @@ Public Class frmLocatieBeheer
 
     End Sub
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmLocatieBeheer_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         listviewopvullen()
     End Sub
     Private Sub listviewopvullen()

@@ -42,11 +42,11 @@ Partial Public Class frmLocatieWijzigen
     Private Sub cbowijzigRekopvullen()
 
         Dim objectenLijst As ArrayList = clsLocatieDA.GetLocaties()
-        Dim object1 As clsLocatie
-        For Each object1 In objectenLijst
+        Dim oLocatie As clsLocatie
+        For Each oLocatie In objectenLijst
             ' Locations share racks, so each rack is added only once.
-            If Not cboWijzigRek.Items.Contains(object1.Rek) Then
-                cboWijzigRek.Items.Add(object1.Rek)
+            If Not cboWijzigRek.Items.Contains(oLocatie.Rek) Then
+                cboWijzigRek.Items.Add(oLocatie.Rek)
             End If
         Next
 
@@ -67,10 +67,10 @@ Partial Public Class frmLocatieWijzigen
         cboWijzigVak.Items.Clear()
         Dim rek As String = cboWijzigRek.Text
         Dim objectenLijst As ArrayList = clsLocatieDA.GetLocaties2(rek)
-        Dim object1 As clsLocatie
-        For Each object1 In objectenLijst
-            If Not cboWijzigVak.Items.Contains(object1.Vak) Then
-                cboWijzigVak.Items.Add(object1.Vak)
+        Dim oLocatie As clsLocatie
+        For Each oLocatie In objectenLijst
+            If Not cboWijzigVak.Items.Contains(oLocatie.Vak) Then
+                cboWijzigVak.Items.Add(oLocatie.Vak)
             End If
         Next
     End Sub
@@ -86,10 +86,10 @@ Partial Public Class frmLocatieWijzigen
         Dim rek As String = cboWijzigRek.Text
         Dim vak As String = cboWijzigVak.Text
         Dim objectenLijst As ArrayList = clsLocatieDA.GetLocaties3(rek, vak)
-        Dim object1 As clsLocatie
-        For Each object1 In objectenLijst
-            If Not cboWijzigSchap.Items.Contains(object1.Schap) Then
-                cboWijzigSchap.Items.Add(object1.Schap)
+        Dim oLocatie As clsLocatie
+        For Each oLocatie In objectenLijst
+            If Not cboWijzigSchap.Items.Contains(oLocatie.Schap) Then
+                cboWijzigSchap.Items.Add(oLocatie.Schap)
             End If
         Next
 
@@ -134,14 +134,14 @@ Partial Public Class frmLocatieWijzigen
         Dim vak As String = cboWijzigVak.Text
         Dim schap As String = cboWijzigSchap.Text
         Dim objectenLijst As ArrayList = clsLocatieDA.GetLocaties4(rek, vak, schap)
-        Dim object1 As clsLocatie
+        Dim oLocatie As clsLocatie
 
         ' If several locations match, the last one's values stay shown. With no match, the fields
         ' keep their previous values.
-        For Each object1 In objectenLijst
-            cboWijzigLocatieSoort.Text = object1.Soort
-            txtWijzigLocatieMaxAantal.Text = object1.MaxAantal
-            txtWijzigId.Text = object1.Id
+        For Each oLocatie In objectenLijst
+            cboWijzigLocatieSoort.Text = oLocatie.Soort
+            txtWijzigLocatieMaxAantal.Text = oLocatie.MaxAantal
+            txtWijzigId.Text = oLocatie.Id
 
         Next
 
@@ -154,15 +154,15 @@ Partial Public Class frmLocatieWijzigen
         Dim vak As String = cboWijzigVak.Text
         Dim schap As String = cboWijzigSchap.Text
         Dim objectenLijst As ArrayList = clsLocatieDA.GetLocaties4(rek, vak, schap)
-        Dim object1 As clsLocatie
+        Dim oLocatie As clsLocatie
         ' Every location matching rek, vak and schap is saved separately. If one fails, a message
         ' is shown and the loop continues with the next. An empty list saves nothing and shows no
         ' message.
-        For Each object1 In objectenLijst
+        For Each oLocatie In objectenLijst
             Try
-                object1.Soort = cboWijzigLocatieSoort.Text
-                object1.MaxAantal = txtWijzigLocatieMaxAantal.Text
-                clsLocatieDA.WijzigLocatie(object1)
+                oLocatie.Soort = cboWijzigLocatieSoort.Text
+                oLocatie.MaxAantal = txtWijzigLocatieMaxAantal.Text
+                clsLocatieDA.WijzigLocatie(oLocatie)
                 ' Raised once per saved location, so listeners may be notified several times per
                 ' click.
                 RaiseEvent LocatieGewijzigd()

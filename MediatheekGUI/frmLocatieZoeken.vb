@@ -77,7 +77,7 @@ Public Class frmLocatieZoeken
             locationid = CInt(CType(myItem.Tag, clsLocatie).Id)
 
             ' alle albums zoeken die aan de geselecteerde locatie werden toegewezen
-            Dim myId As ArrayList = clsLocatieDA.GetId(CStr(locationid))
+            Dim myLocs As ArrayList = clsLocatieDA.GetId(CStr(locationid))
 
         Next myItem
 
